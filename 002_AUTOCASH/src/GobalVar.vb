@@ -27,6 +27,7 @@ Module GobalVar
         Dim bReportFunc As Boolean
         Dim bMCQFunc As Boolean
         Dim bLogin As Boolean
+        Dim bZENRELIXFunc As Boolean
     End Structure
 
     Public Const TD_PASSWORD As String = "TD_PASSWORD_PLACEHOLDER"

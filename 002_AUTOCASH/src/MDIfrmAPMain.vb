@@ -133,7 +133,7 @@ Friend Class MDIfrmAPMain
 
         Call EnableFunction()
 
-        Main()
+        ModAPmain.Main()
 
         Logger.GetInstance().WriteLog("APMain.MDIfrmAPMain_Load end", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
     End Sub

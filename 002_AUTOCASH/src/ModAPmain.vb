@@ -207,7 +207,7 @@ Module ModAPmain
         Replace_String = Outs
     End Function
 
-    Sub Check_TextBox_Len(ByRef txtBox As Object, ByVal Ilen As Integer)
+    Sub sbr01_CheckLen(ByRef txtBox As Object, ByVal Ilen As Integer)
         ' ********************************************************
         ' Date Rev:     14 Aug 1995
         ' Function:     Check the length of textbox

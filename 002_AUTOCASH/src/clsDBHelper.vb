@@ -288,4 +288,26 @@ Public Class clsDBHelper
         Return count
     End Function
 
+    ''' <summary>
+    ''' Runs sSql, whose ? markers take the values in order, on a connection of its own. A SELECT
+    ''' gives an updatable recordset that CloseRecordset releases; any other statement a closed one.
+    ''' </summary>
+    Public Shared Function ExecuteCommand(ByVal sSql As String, ByVal ParamArray values() As Object) As ADODB.Recordset
+        Dim connection As New ADODB.ConnectionClass
+        connection.Open(GetConnectString("acmaster.mdb"))
+        Dim command As New ADODB.Command
+        command.ActiveConnection = connection
+        command.CommandText = sSql
+        Dim rs As ADODB.Recordset = command.Execute(, values)
+        If rs.State <> ADODB.ObjectStateEnum.adStateOpen Then connection.Close()
+        Return rs
+    End Function
+
+    Public Shared Sub CloseRecordset(ByVal rs As ADODB.Recordset)
+        If rs IsNot Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then
+            rs.Close()
+            rs.ActiveConnection.Close()
+        End If
+    End Sub
+
 End Class

@@ -1139,6 +1139,57 @@ Friend Class frmMaintenance
         Logger.GetInstance.WriteLog("BindGridView end ", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
     End Sub
 
+    ''' <summary>
+    ''' Writes what frmInputTxn passes for the open batch: Add (1) and Duplicate (5) add a row,
+    ''' Edit (2) changes and Delete (3) removes the row selected in the grid. sACNo has the form
+    ''' BBB-RRR-account; a DELETE amount is stored as 0 with the word kept in spAmtDesc.
+    ''' </summary>
+    Public Sub UpdateRec(ByVal nAction As Short, ByVal sACName As String, ByVal sACNo As String, ByVal sAmount As String, ByVal sRef As String)
+        Logger.GetInstance.WriteLog("UpdateRec start, action:" & nAction, LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
+        If nAction = ACTION_ADD Or nAction = ACTION_DUPLICATE Then
+            APDetailRecordSet.AddNew()
+            APDetailRecordSet.Fields("spfilename").Value = ModAPmain.sgCurFileName
+        Else
+            APDetailRecordSet.Bookmark = dgvAmount.SelectedRows(0).Tag
+            If nAction = ACTION_DELETE Then
+                APDetailRecordSet.Delete()
+            Else
+                APDetailRecordSet.Edit()
+            End If
+        End If
+        If nAction <> ACTION_DELETE Then
+            With APDetailRecordSet
+                .Fields("spacname").Value = sACName
+                .Fields("sptmpacno").Value = sACNo
+                .Fields("spbankcode").Value = Mid(sACNo, 1, 3)
+                .Fields("spbranchcode").Value = Mid(sACNo, 5, 3)
+                .Fields("spacno").Value = Trim(Mid(sACNo, 9, 31))
+                .Fields("spamount").Value = If(sAmount = "DELETE", 0D, CDec(sAmount))
+                .Fields("spAmtDesc").Value = sAmount
+                .Fields("sppayref").Value = sRef
+                .Update()
+            End With
+        End If
+        BindGridView(APDetailRecordSet)
+        Cal_Total()
+        Logger.GetInstance.WriteLog("UpdateRec end", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
+    End Sub
+
+    ''' <summary>
+    ''' The "Delete Amount" button: removes the batch's rows whose amount is the word DELETE.
+    ''' </summary>
+    Private Sub cmdDelAmt_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        If MsgBox(MC_CONFIRM_DEL_AMT, MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, MT_CONFIRM_DEL_AMT) = MsgBoxResult.No Then
+            Exit Sub
+        End If
+        Logger.GetInstance.WriteLog("cmdDelAmt_Click, action:" & ACTION_DEL_AMT, LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
+        clsDBHelper.ExecuteCommand("DELETE FROM APDETAIL WHERE SPFILENAME = ? AND spAmtDesc = ?", ModAPmain.sgCurFileName, "DELETE")
+        clsDBHelper.CloseDAORecordSet(APDetailRecordSet)
+        APDetailRecordSet = clsDBHelper.GetDAORecordset(APDetailSql)
+        BindGridView(APDetailRecordSet)
+        Cal_Total()
+    End Sub
+
     Public Sub CalculateTotal()
         Cal_Total()
     End Sub

@@ -1,0 +1,211 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmGenFile
+#Region "Windows Form Designer generated code "
+    <System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
+        MyBase.New()
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+    End Sub
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
+        If Disposing Then
+            If Not components Is Nothing Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(Disposing)
+    End Sub
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+    Public WithEvents lblCapBatchID As System.Windows.Forms.Label
+    Public WithEvents cboBatchID As System.Windows.Forms.ComboBox
+    Public WithEvents lblCapRef As System.Windows.Forms.Label
+    Public WithEvents lblRef As System.Windows.Forms.Label
+    Public WithEvents lblCapACNo As System.Windows.Forms.Label
+    Public WithEvents lblACNo As System.Windows.Forms.Label
+    Public WithEvents lblCapTxType As System.Windows.Forms.Label
+    Public WithEvents lblTxType As System.Windows.Forms.Label
+    Public WithEvents lblCapPostDate As System.Windows.Forms.Label
+    Public WithEvents mskPostDate As System.Windows.Forms.MaskedTextBox
+    Public WithEvents lblCapPathname As System.Windows.Forms.Label
+    Public WithEvents txtPathname As System.Windows.Forms.TextBox
+    Public WithEvents lblCapFileName As System.Windows.Forms.Label
+    Public WithEvents txtFileName As System.Windows.Forms.TextBox
+    Public WithEvents ctlProgressBar As System.Windows.Forms.ProgressBar
+    Public WithEvents cmdOK As System.Windows.Forms.Button
+    Public WithEvents cmdCancel As System.Windows.Forms.Button
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.lblCapBatchID = New System.Windows.Forms.Label()
+        Me.cboBatchID = New System.Windows.Forms.ComboBox()
+        Me.lblCapRef = New System.Windows.Forms.Label()
+        Me.lblRef = New System.Windows.Forms.Label()
+        Me.lblCapACNo = New System.Windows.Forms.Label()
+        Me.lblACNo = New System.Windows.Forms.Label()
+        Me.lblCapTxType = New System.Windows.Forms.Label()
+        Me.lblTxType = New System.Windows.Forms.Label()
+        Me.lblCapPostDate = New System.Windows.Forms.Label()
+        Me.mskPostDate = New System.Windows.Forms.MaskedTextBox()
+        Me.lblCapPathname = New System.Windows.Forms.Label()
+        Me.txtPathname = New System.Windows.Forms.TextBox()
+        Me.lblCapFileName = New System.Windows.Forms.Label()
+        Me.txtFileName = New System.Windows.Forms.TextBox()
+        Me.ctlProgressBar = New System.Windows.Forms.ProgressBar()
+        Me.cmdOK = New System.Windows.Forms.Button()
+        Me.cmdCancel = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        '
+        'lblCapBatchID
+        '
+        Me.lblCapBatchID.Location = New System.Drawing.Point(16, 23)
+        Me.lblCapBatchID.Name = "lblCapBatchID"
+        Me.lblCapBatchID.Size = New System.Drawing.Size(130, 17)
+        Me.lblCapBatchID.Text = "Batch ID :"
+        '
+        'cboBatchID
+        '
+        Me.cboBatchID.Location = New System.Drawing.Point(150, 20)
+        Me.cboBatchID.Name = "cboBatchID"
+        Me.cboBatchID.Size = New System.Drawing.Size(260, 20)
+        Me.cboBatchID.TabIndex = 0
+        Me.cboBatchID.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        '
+        'lblCapRef
+        '
+        Me.lblCapRef.Location = New System.Drawing.Point(16, 53)
+        Me.lblCapRef.Name = "lblCapRef"
+        Me.lblCapRef.Size = New System.Drawing.Size(130, 17)
+        Me.lblCapRef.Text = "Batch Name :"
+        '
+        'lblRef
+        '
+        Me.lblRef.Location = New System.Drawing.Point(150, 50)
+        Me.lblRef.Name = "lblRef"
+        Me.lblRef.Size = New System.Drawing.Size(260, 20)
+        Me.lblRef.TabIndex = 1
+        '
+        'lblCapACNo
+        '
+        Me.lblCapACNo.Location = New System.Drawing.Point(16, 83)
+        Me.lblCapACNo.Name = "lblCapACNo"
+        Me.lblCapACNo.Size = New System.Drawing.Size(130, 17)
+        Me.lblCapACNo.Text = "A/C No. :"
+        '
+        'lblACNo
+        '
+        Me.lblACNo.Location = New System.Drawing.Point(150, 80)
+        Me.lblACNo.Name = "lblACNo"
+        Me.lblACNo.Size = New System.Drawing.Size(260, 20)
+        Me.lblACNo.TabIndex = 2
+        '
+        'lblCapTxType
+        '
+        Me.lblCapTxType.Location = New System.Drawing.Point(16, 113)
+        Me.lblCapTxType.Name = "lblCapTxType"
+        Me.lblCapTxType.Size = New System.Drawing.Size(130, 17)
+        Me.lblCapTxType.Text = "Transaction Type :"
+        '
+        'lblTxType
+        '
+        Me.lblTxType.Location = New System.Drawing.Point(150, 110)
+        Me.lblTxType.Name = "lblTxType"
+        Me.lblTxType.Size = New System.Drawing.Size(260, 20)
+        Me.lblTxType.TabIndex = 3
+        '
+        'lblCapPostDate
+        '
+        Me.lblCapPostDate.Location = New System.Drawing.Point(16, 143)
+        Me.lblCapPostDate.Name = "lblCapPostDate"
+        Me.lblCapPostDate.Size = New System.Drawing.Size(130, 17)
+        Me.lblCapPostDate.Text = "Posting Date :"
+        '
+        'mskPostDate
+        '
+        Me.mskPostDate.Location = New System.Drawing.Point(150, 140)
+        Me.mskPostDate.Name = "mskPostDate"
+        Me.mskPostDate.Size = New System.Drawing.Size(260, 20)
+        Me.mskPostDate.TabIndex = 4
+        Me.mskPostDate.Mask = "##/##/####"
+        '
+        'lblCapPathname
+        '
+        Me.lblCapPathname.Location = New System.Drawing.Point(16, 173)
+        Me.lblCapPathname.Name = "lblCapPathname"
+        Me.lblCapPathname.Size = New System.Drawing.Size(130, 17)
+        Me.lblCapPathname.Text = "Destination Folder :"
+        '
+        'txtPathname
+        '
+        Me.txtPathname.Location = New System.Drawing.Point(150, 170)
+        Me.txtPathname.Name = "txtPathname"
+        Me.txtPathname.Size = New System.Drawing.Size(260, 20)
+        Me.txtPathname.TabIndex = 5
+        '
+        'lblCapFileName
+        '
+        Me.lblCapFileName.Location = New System.Drawing.Point(16, 203)
+        Me.lblCapFileName.Name = "lblCapFileName"
+        Me.lblCapFileName.Size = New System.Drawing.Size(130, 17)
+        Me.lblCapFileName.Text = "File Name :"
+        '
+        'txtFileName
+        '
+        Me.txtFileName.Location = New System.Drawing.Point(150, 200)
+        Me.txtFileName.Name = "txtFileName"
+        Me.txtFileName.Size = New System.Drawing.Size(260, 20)
+        Me.txtFileName.TabIndex = 6
+        '
+        'ctlProgressBar
+        '
+        Me.ctlProgressBar.Location = New System.Drawing.Point(16, 230)
+        Me.ctlProgressBar.Name = "ctlProgressBar"
+        Me.ctlProgressBar.Size = New System.Drawing.Size(394, 16)
+        Me.ctlProgressBar.Visible = False
+        '
+        'cmdOK
+        '
+        Me.cmdOK.Location = New System.Drawing.Point(250, 262)
+        Me.cmdOK.Name = "cmdOK"
+        Me.cmdOK.Size = New System.Drawing.Size(76, 26)
+        Me.cmdOK.TabIndex = 7
+        Me.cmdOK.Text = "OK"
+        '
+        'cmdCancel
+        '
+        Me.cmdCancel.Location = New System.Drawing.Point(334, 262)
+        Me.cmdCancel.Name = "cmdCancel"
+        Me.cmdCancel.Size = New System.Drawing.Size(76, 26)
+        Me.cmdCancel.TabIndex = 8
+        Me.cmdCancel.Text = "Cancel"
+        '
+        'frmGenFile
+        '
+        Me.ClientSize = New System.Drawing.Size(430, 302)
+        Me.Controls.Add(Me.lblCapBatchID)
+        Me.Controls.Add(Me.cboBatchID)
+        Me.Controls.Add(Me.lblCapRef)
+        Me.Controls.Add(Me.lblRef)
+        Me.Controls.Add(Me.lblCapACNo)
+        Me.Controls.Add(Me.lblACNo)
+        Me.Controls.Add(Me.lblCapTxType)
+        Me.Controls.Add(Me.lblTxType)
+        Me.Controls.Add(Me.lblCapPostDate)
+        Me.Controls.Add(Me.mskPostDate)
+        Me.Controls.Add(Me.lblCapPathname)
+        Me.Controls.Add(Me.txtPathname)
+        Me.Controls.Add(Me.lblCapFileName)
+        Me.Controls.Add(Me.txtFileName)
+        Me.Controls.Add(Me.ctlProgressBar)
+        Me.Controls.Add(Me.cmdOK)
+        Me.Controls.Add(Me.cmdCancel)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmGenFile"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Generate File"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
+#End Region
+End Class

@@ -126,11 +126,12 @@ Namespace JetStandIn
                     rowIds = New List(Of Long)
                     While reader.Read()
                         Dim row(columns.Count - 1) As Object
+                        Dim rowId As Long = If(table Is Nothing, 0, Convert.ToInt64(reader.GetValue(0)))
                         For i As Integer = 0 To columns.Count - 1
-                            row(i) = ReadValue(reader, i + first, columns(i))
+                            row(i) = ReadValue(reader, i + first, columns(i), connection, table, rowId)
                         Next
                         rows.Add(row)
-                        If table IsNot Nothing Then rowIds.Add(Convert.ToInt64(reader.GetValue(0)))
+                        If table IsNot Nothing Then rowIds.Add(rowId)
                     End While
                 End Using
             End Using
@@ -169,13 +170,20 @@ Namespace JetStandIn
             Return column
         End Function
 
-        Private Function ReadValue(ByVal reader As SqliteDataReader, ByVal index As Integer, ByVal column As ColumnInfo) As Object
+        Private Function ReadValue(ByVal reader As SqliteDataReader, ByVal index As Integer, ByVal column As ColumnInfo,
+                                   ByVal connection As SqliteConnection, ByVal table As String, ByVal rowId As Long) As Object
             If reader.IsDBNull(index) Then Return DBNull.Value
             Dim value As Object
             Try
                 value = reader.GetValue(index)
-            Catch ex As FormatException
-                value = reader.GetString(index)
+            Catch ex As Exception
+                ' Text the provider cannot read as the column's type (a date that literal SQL wrote
+                ' as text) is read again as text.
+                If table Is Nothing Then Return DBNull.Value
+                Using command As New SqliteCommand("SELECT CAST([" & column.Name & "] AS TEXT) FROM [" & table & "] WHERE rowid = @rowid", connection)
+                    command.Parameters.Add(New SqliteParameter("@rowid", rowId))
+                    value = command.ExecuteScalar()
+                End Using
             End Try
             If column.ClrType Is Nothing Then
                 ' An expression: its type follows its first value (counts are Jet's Long).
@@ -257,7 +265,7 @@ Namespace JetStandIn
                     reader.Read()
                     For i As Integer = 0 To columns.Count - 1
                         Dim ordinal As Integer = reader.GetOrdinal(columns(i).Name)
-                        values(i) = If(ordinal < 0, DBNull.Value, ReadValue(reader, ordinal, columns(i)))
+                        values(i) = If(ordinal < 0, DBNull.Value, ReadValue(reader, ordinal, columns(i), connection, table, rowId))
                     Next
                 End Using
             End Using

@@ -42,7 +42,7 @@ Public Module TestDb
                     While r.Read()
                         Dim row(r.FieldCount - 1) As Object
                         For i = 0 To r.FieldCount - 1
-                            row(i) = If(r.IsDBNull(i), Nothing, CObj(r.GetString(i)))
+                            row(i) = If(r.IsDBNull(i), Nothing, Convert.ToString(r.GetValue(i), Globalization.CultureInfo.InvariantCulture))
                         Next
                         result.Add(row)
                     End While
@@ -107,7 +107,10 @@ Public Class UiDriver
             ElseIf f.Modal Then
                 _seen.Add(f)
                 Console.Error.WriteLine("MODAL " & f.GetType().FullName & " " & f.Name)
-                If Handlers.ContainsKey(f.Name) Then Handlers(f.Name)(f) Else f.Close()
+                ' The handler runs after this tick, so the dialogs it opens are answered too.
+                Dim handler As Action(Of Form) = Nothing
+                If Not Handlers.TryGetValue(f.Name, handler) Then handler = Sub(x) x.Close()
+                f.BeginInvoke(handler, f)
             End If
         Next
     End Sub

@@ -72,6 +72,7 @@ Friend Class frmPrintRptMCQ
             frmPreview.Display(sBatchID, sBatchName, "MCQ")
         Else
             Me.Close()
+            Me.PrintReport(False, "AC03")
         End If
 
         Logger.GetInstance.WriteLog("frmPrintRptMCQ.cmdOK_Click end", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")

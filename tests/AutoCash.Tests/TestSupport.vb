@@ -69,8 +69,8 @@ Public Module TestDb
     End Sub
 
     Public Sub AddChequeBatch(ByVal batchID As String)
-        Exec("INSERT INTO BatchHeader (batch_id, batch_name, cust_name1, cust_name2, bank_id, branch_code, ccy_code, acct_no, acct_name, txn_type) " &
-             "VALUES (?, 'CHEQUES', 'CUST ONE', 'CUST TWO', '016', '001', 'HKD', '987654321', 'ACME LTD', '81')", batchID)
+        Exec("INSERT INTO BatchHeader (batch_id, batch_name, cust_name1, cust_name2, bank_id, branch_code, ccy_code, acct_no, acct_name, txn_type, last_update_date) " &
+             "VALUES (?, 'CHEQUES', 'CUST ONE', 'CUST TWO', '016', '001', 'HKD', '987654321', 'ACME LTD', '81', '2026-12-01 00:00:00')", batchID)
     End Sub
 End Module
 
@@ -93,7 +93,6 @@ Public Class UiDriver
 
     Private Sub Tick(sender As Object, e As EventArgs) Handles _timer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Environment.GetEnvironmentVariable("UIDRIVER_TRACE") = "1" Then Console.Error.WriteLine("FORM " & f.GetType().Name & " visible=" & f.Visible & " modal=" & f.Modal)
             If Not f.Visible OrElse _seen.Contains(f) Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
                 _seen.Add(f)
@@ -106,13 +105,22 @@ Public Class UiDriver
                 pick.PerformClick()
             ElseIf f.Modal Then
                 _seen.Add(f)
-                Console.Error.WriteLine("MODAL " & f.GetType().FullName & " " & f.Name)
                 ' The handler runs after this tick, so the dialogs it opens are answered too.
                 Dim handler As Action(Of Form) = Nothing
                 If Not Handlers.TryGetValue(f.Name, handler) Then handler = Sub(x) x.Close()
-                f.BeginInvoke(handler, f)
+                f.BeginInvoke(New Action(Of Action(Of Form), Form)(AddressOf Run), handler, f)
             End If
         Next
+    End Sub
+
+    ''' <summary>A handler that fails closes its form, so that no test waits on it; the error is kept.</summary>
+    Private Sub Run(ByVal handler As Action(Of Form), ByVal f As Form)
+        Try
+            handler(f)
+        Catch ex As Exception
+            Messages.Add("HANDLER FAILED: " & ex.ToString())
+            If f.Visible Then f.Close()
+        End Try
     End Sub
 
     Public Shared Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)

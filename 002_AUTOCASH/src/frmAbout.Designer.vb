@@ -87,6 +87,7 @@ Partial Class frmAbout
         '
         'frmAbout
         '
+        Me.AcceptButton = Me.cmdOK
         Me.ClientSize = New System.Drawing.Size(370, 158)
         Me.Controls.Add(Me.lblProduct)
         Me.Controls.Add(Me.lblProductValue)

@@ -103,6 +103,8 @@ Partial Class frmChgPwd
         '
         'frmChgPwd
         '
+        Me.AcceptButton = Me.cmdOK
+        Me.CancelButton = Me.cmdCancel
         Me.ClientSize = New System.Drawing.Size(370, 158)
         Me.Controls.Add(Me.lblOldPwd)
         Me.Controls.Add(Me.txtOldPwd)

@@ -89,6 +89,8 @@ Partial Class frmEncrypt
         '
         'frmEncrypt
         '
+        Me.AcceptButton = Me.cmdOK
+        Me.CancelButton = Me.cmdCancel
         Me.ClientSize = New System.Drawing.Size(430, 128)
         Me.Controls.Add(Me.lblCapSourceFile)
         Me.Controls.Add(Me.txtSourceFile)

@@ -180,6 +180,8 @@ Partial Class frmGenFile
         '
         'frmGenFile
         '
+        Me.AcceptButton = Me.cmdOK
+        Me.CancelButton = Me.cmdCancel
         Me.ClientSize = New System.Drawing.Size(430, 302)
         Me.Controls.Add(Me.lblCapBatchID)
         Me.Controls.Add(Me.cboBatchID)

@@ -143,6 +143,8 @@ Partial Class frmGenMCQ
         '
         'frmGenMCQ
         '
+        Me.AcceptButton = Me.cmdOK
+        Me.CancelButton = Me.cmdCancel
         Me.ClientSize = New System.Drawing.Size(430, 242)
         Me.Controls.Add(Me.lblCapBatchID)
         Me.Controls.Add(Me.cboBatchID)

@@ -160,6 +160,8 @@ Partial Class frmInputUser
         '
         'frmInputUser
         '
+        Me.AcceptButton = Me.cmdOK
+        Me.CancelButton = Me.cmdCancel
         Me.ClientSize = New System.Drawing.Size(370, 248)
         Me.Controls.Add(Me.lblUserID)
         Me.Controls.Add(Me.txtUserID)

@@ -2,21 +2,10 @@ Imports AUTOCASH
 
 ''' <summary>Manager-cheque batches (81): entries with remittance lines, imports and the .MCQ file.</summary>
 Public Class ChequeTests
-    Implements IDisposable
-    Private ReadOnly _driver As New UiDriver()
-    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "autocash-mcq-" & Guid.NewGuid().ToString("N"))
+    Inherits ScreenTest
 
     Public Sub New()
-        TestDb.Fresh(registered:=True)
-        Directory.CreateDirectory(_dir)
         TestDb.AddChequeBatch("C0001")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Name <> "MDIfrmAPMain").ToList()
-            f.Close()
-        Next
-        _driver.Dispose()
     End Sub
 
     ''' <summary>A weekday 2 to 4 days ahead, as the value date rules want it.</summary>
@@ -59,7 +48,7 @@ Public Class ChequeTests
     <Fact>
     Public Sub Entries_AddWithLinesSaveAndAddNewEditAndDelete()
         Dim f = OpenBatch("C0001")
-        _driver.Handlers("frmInputTxnMCQ") = Sub(d)
+        Driver.Handlers("frmInputTxnMCQ") = Sub(d)
                                                  FillPayment(d, "FIRST PAYEE", "100.50", 3, "INVOICE 1", "INVOICE 2")
                                                  UiDriver.Find(Of Button)(d, "cmdNext").PerformClick()
                                                  FillPayment(d, "SECOND PAYEE", "20", 0)
@@ -74,7 +63,7 @@ Public Class ChequeTests
         Assert.Equal("120.50", f.lblTotalAmt.Text)
         Assert.Equal("120.5", TestDb.Scalar("SELECT txn_amt FROM BatchHeader WHERE batch_id = 'C0001'"))
 
-        _driver.Handlers("frmInputTxnMCQ") = Sub(d)
+        Driver.Handlers("frmInputTxnMCQ") = Sub(d)
                                                  UiDriver.Find(Of TextBox)(d, "txtPayeeName1").Text = "FIRST PAYEE EDITED"
                                                  UiDriver.Find(Of Button)(d, "cmdSave").PerformClick()
                                              End Sub
@@ -83,8 +72,8 @@ Public Class ChequeTests
         Assert.Equal("FIRST PAYEE EDITED", Payments("C0001")(0)(1))
         Assert.Equal({"INVOICE 1", "INVOICE 2"}, Lines("C0001", 1))
 
-        _driver.Answers.Enqueue("Yes")
-        _driver.Handlers("frmInputTxnMCQ") = Sub(d) UiDriver.Find(Of Button)(d, "cmdDelete").PerformClick()
+        Driver.Answers.Enqueue("Yes")
+        Driver.Handlers("frmInputTxnMCQ") = Sub(d) UiDriver.Find(Of Button)(d, "cmdDelete").PerformClick()
         f.dgvPayment.Rows(0).Selected = True
         f.cmdDelete.PerformClick()
         Assert.Single(Payments("C0001"))
@@ -95,14 +84,14 @@ Public Class ChequeTests
     <Fact>
     Public Sub McqFile_GeneratedThenImportedIntoAnotherBatchGivesThePaymentsBack()
         Dim f = OpenBatch("C0001")
-        _driver.Handlers("frmInputTxnMCQ") = Sub(d)
+        Driver.Handlers("frmInputTxnMCQ") = Sub(d)
                                                  FillPayment(d, "ANN LEE", "1234.56", 1, "LINE A", "LINE B")
                                                  UiDriver.Find(Of Button)(d, "cmdSave").PerformClick()
                                              End Sub
         f.cmdAdd.PerformClick()
         f.Close()
         Dim gen As New frmGenMCQ()
-        Dim file = Path.Combine(_dir, "C0001.MCQ")
+        Dim file = Path.Combine(TempDir, "C0001.MCQ")
         Assert.True(gen.GenMCQFile("C0001", file))
         Assert.Equal("1", TestDb.Scalar("SELECT genfile_cnt FROM BatchHeader WHERE batch_id = 'C0001'"))
 
@@ -117,23 +106,23 @@ Public Class ChequeTests
     Public Sub GenerateMcq_RefusesAnEmptyBatchAMissingFolderAndABlankName()
         Dim gen As New frmGenMCQ()
         gen.Display(TASK_GEN_MCQ)
-        gen.txtPathname.Text = Path.Combine(_dir, "missing")
+        gen.txtPathname.Text = Path.Combine(TempDir, "missing")
         gen.cmdOK.PerformClick()
-        gen.txtPathname.Text = _dir
+        gen.txtPathname.Text = TempDir
         gen.txtFileName.Text = ""
         gen.cmdOK.PerformClick()
         gen.txtFileName.Text = "X.MCQ"
         gen.cmdOK.PerformClick()
-        Assert.Equal(3, _driver.Messages.Count)
-        Assert.Contains(MC_INVALID_DIR, _driver.Messages(0))
-        Assert.Contains(MC_REQUIRED_FIELD, _driver.Messages(1))
-        Assert.Contains(MC_NO_RECORD, _driver.Messages(2))
-        Assert.False(File.Exists(Path.Combine(_dir, "X.MCQ")))
+        Assert.Equal(3, Driver.Messages.Count)
+        Assert.Contains(MC_INVALID_DIR, Driver.Messages(0))
+        Assert.Contains(MC_REQUIRED_FIELD, Driver.Messages(1))
+        Assert.Contains(MC_NO_RECORD, Driver.Messages(2))
+        Assert.False(File.Exists(Path.Combine(TempDir, "X.MCQ")))
     End Sub
 
     <Fact>
     Public Sub InterfaceFile_TakesGoodPaymentsWithLinesAndRejectsABadOneWithReasons()
-        Dim file = Path.Combine(_dir, "mcq.txt")
+        Dim file = Path.Combine(TempDir, "mcq.txt")
         Dim vd = ValueDate().ToString("yyyy/MM/dd")
         IO.File.WriteAllLines(file, {
             """C0001"",""81"",""016-001-987654321"",""ACME LTD"",""CHEQUES""",

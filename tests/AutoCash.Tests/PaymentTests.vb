@@ -2,21 +2,7 @@ Imports AUTOCASH
 
 ''' <summary>Payment batches (08, 20, 22): new batch, entries, imports, delete and duplicate.</summary>
 Public Class PaymentTests
-    Implements IDisposable
-    Private ReadOnly _driver As New UiDriver()
-    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "autocash-pay-" & Guid.NewGuid().ToString("N"))
-
-    Public Sub New()
-        TestDb.Fresh(registered:=True)
-        Directory.CreateDirectory(_dir)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Name <> "MDIfrmAPMain").ToList()
-            f.Close()
-        Next
-        _driver.Dispose()
-    End Sub
+    Inherits ScreenTest
 
     Private Function OpenBatch(ByVal batchID As String) As frmMaintenance
         ModAPmain.sgCurFileName = batchID
@@ -39,14 +25,14 @@ Public Class PaymentTests
                        UiDriver.Find(Of TextBox)(f, "txtRef").Text = "SALARY DEC"
                        UiDriver.Find(Of Button)(f, "cmdOK").PerformClick()
                    End Sub
-        _driver.Handlers("frmNewBatch") = Sub(f)
+        Driver.Handlers("frmNewBatch") = Sub(f)
                                               fill(f, "B0001", "016-001-12345678")
                                               fill(f, "B0002", "004-001-12345678")
                                               fill(f, "B0002", "052-001-12345678")
                                           End Sub
         Forms.MDIfrmAPMain.mnuNew_Click(Nothing, EventArgs.Empty)
-        Assert.Contains(_driver.Messages, Function(m) m.Contains("Batch with the same ID already exists."))
-        Assert.Contains(_driver.Messages, Function(m) m.Contains("Bank code is invalid. (Must be 016 or 052 only)"))
+        Assert.Contains(Driver.Messages, Function(m) m.Contains("Batch with the same ID already exists."))
+        Assert.Contains(Driver.Messages, Function(m) m.Contains("Bank code is invalid. (Must be 016 or 052 only)"))
         Assert.Equal("22", TestDb.Scalar("SELECT fpPayCode FROM APHEADER WHERE fpFileName = 'B0002'"))
         Assert.Equal("052-001-12345678", TestDb.Scalar("SELECT fpTmpACNO FROM APHEADER WHERE fpFileName = 'B0002'"))
         Assert.Equal("B0002", Forms.frmMaintenance.lblFileName.Text)
@@ -56,7 +42,7 @@ Public Class PaymentTests
     Public Sub Entries_AddEditDuplicateDeleteAndDeleteAmount_KeepGridAndTotals()
         TestDb.AddPaymentBatch("B0001", "20", {"FIRST PAYEE", "016-001-111111", "100.00", "R1"})
         Dim f = OpenBatch("B0001")
-        _driver.Handlers("frmInputTxn") = Sub(d)
+        Driver.Handlers("frmInputTxn") = Sub(d)
                                               UiDriver.Find(Of TextBox)(d, "txtACName").Text = "SECOND PAYEE"
                                               UiDriver.Find(Of MaskedTextBox)(d, "mskACNO").Text = "016-002-2222222"
                                               UiDriver.Find(Of MaskedTextBox)(d, "mskAmount").Text = "1234567.50"
@@ -77,7 +63,7 @@ Public Class PaymentTests
         Assert.Equal("1", f.lblDelAmtCnt.Text)
         Assert.Equal("0", Entries("B0001")(0)(3))
 
-        _driver.Answers.Enqueue("Yes")
+        Driver.Answers.Enqueue("Yes")
         f.cmdDelAmt.PerformClick()
         Assert.Equal("2", f.lblTotalCnt.Text)
         Assert.Equal("0", f.lblDelAmtCnt.Text)
@@ -102,13 +88,13 @@ Public Class PaymentTests
         Assert.Equal("ALPHA", f.dgvAmount.SelectedRows(0).Cells(3).Value)
         f.txtSearch.Text = "ZZ"
         f.cmdSearch.PerformClick()
-        Assert.Contains(_driver.Messages, Function(m) m.Contains("No match found"))
+        Assert.Contains(Driver.Messages, Function(m) m.Contains("No match found"))
     End Sub
 
     <Fact>
     Public Sub ImportInterfaceFile_AddsGoodLinesAndReportsBadOnesWithTheirReasons()
         TestDb.AddPaymentBatch("B0001", "20")
-        Dim file = Path.Combine(_dir, "pay.txt")
+        Dim file = Path.Combine(TempDir, "pay.txt")
         IO.File.WriteAllLines(file, {
             """B0001"",""20"",""016-001-123456789"",""ACME LTD"",""BATCH B0001""",
             """016-001-1111111"",""GOOD PAYEE"",""150.25"",""INV1""",
@@ -125,7 +111,7 @@ Public Class PaymentTests
     <Fact>
     Public Sub ImportRules_DhbAmountsHaveTwoImpliedDecimalsAndAllRejectedMeansStatus3()
         TestDb.AddPaymentBatch("B0001", "22")
-        Dim dhb = Path.Combine(_dir, "old.dhb")
+        Dim dhb = Path.Combine(TempDir, "old.dhb")
         Dim detail = Function(name As String, amount As String) "D" & "REF1".PadRight(12) & name.PadRight(140) & "016" & "001" & "123456789".PadRight(31) & amount & "0101" & Space(6) & "REF1"
         IO.File.WriteAllLines(dhb, {"P016001" & "123456789".PadRight(31) & "22 " & "BATCH B0001 " & "01012027" & " " & "APPB0001" & "00001" & "00000012345" & "0000000" & "000000000000" & "ACME LTD",
                                     detail("DHB PAYEE", "0000123450")})
@@ -166,8 +152,8 @@ Public Class PaymentTests
     <Fact>
     Public Sub DeleteBatch_RemovesTheHeaderAndItsRows()
         TestDb.AddPaymentBatch("B0001", "20", {"PAYEE", "016-001-111111", "1.00", "R"})
-        _driver.Answers.Enqueue("Yes")
-        _driver.Handlers("frmSelectBatch") = Sub(f)
+        Driver.Answers.Enqueue("Yes")
+        Driver.Handlers("frmSelectBatch") = Sub(f)
                                                  Dim grid = UiDriver.Find(Of DataGridView)(f, "dgvBatch")
                                                  grid.Rows(0).Selected = True
                                                  UiDriver.Find(Of Button)(f, "cmdOK").PerformClick()

@@ -3,19 +3,10 @@ Imports Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
 
 ''' <summary>Reports AC01, AC02 and AC03: the report text and the pages the printer stand-in records.</summary>
 Public Class ReportTests
-    Implements IDisposable
-    Private ReadOnly _driver As New UiDriver()
+    Inherits ScreenTest
 
     Public Sub New()
-        TestDb.Fresh(registered:=True)
         If File.Exists(Printer.OutputFile) Then File.Delete(Printer.OutputFile)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Name <> "MDIfrmAPMain").ToList()
-            f.Close()
-        Next
-        _driver.Dispose()
     End Sub
 
     Private Function Printed() As String()
@@ -23,7 +14,7 @@ Public Class ReportTests
     End Function
 
     Private Sub RunReport(ByVal formName As String, ByVal grid As String, ByVal preview As Boolean, ByVal show As Action)
-        _driver.Handlers(formName) = Sub(f)
+        Driver.Handlers(formName) = Sub(f)
                                          UiDriver.Find(Of DataGridView)(f, grid).Rows(0).Selected = True
                                          UiDriver.Find(Of CheckBox)(f, "chkPreview").Checked = preview
                                          UiDriver.Find(Of Button)(f, "cmdOK").PerformClick()
@@ -63,7 +54,7 @@ Public Class ReportTests
         Dim reason = "Invalid A/C Number; Invalid A/C Name (""#"" char is not acceptable); Amount cannot be zero"
         TestDb.Exec("UPDATE ImportRptHeader SET BatchID = 'B0001', BatchName = 'NAME', TxType = 'Sundry Credit', TotalCount = 2, InsertCount = 1, RejectCount = 1, Status = 2, ImportFileName = 'pay.txt'")
         TestDb.Exec("INSERT INTO ImportRptDetail ([LineNo], ACNo, ACName, Amount, Reference, RejectReason) VALUES (3, '016-001-12', 'BAD#', '0', 'R', ?)", reason)
-        _driver.Handlers("frmImportRpt") = Sub(f) UiDriver.Find(Of Button)(f, "cmdOK").PerformClick()
+        Driver.Handlers("frmImportRpt") = Sub(f) UiDriver.Find(Of Button)(f, "cmdOK").PerformClick()
         Forms.MDIfrmAPMain.mnuRptAP02_Click(Nothing, EventArgs.Empty)
         Dim lines = Printed()
         Assert.Contains(lines, Function(l) l.Contains("NO. OF RECORDS REJECTED      : 1"))

@@ -2,23 +2,14 @@ Imports AUTOCASH
 
 ''' <summary>Start, registration, sign-in, passwords, roles, user profiles, settings and help.</summary>
 Public Class SystemTests
-    Implements IDisposable
-    Private ReadOnly _driver As New UiDriver()
+    Inherits ScreenTest
 
     Public Sub New()
-        TestDb.Fresh(registered:=True)
         GobalVar.ugSystem.bLogin = True
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Name <> "MDIfrmAPMain").ToList()
-            f.Close()
-        Next
-        _driver.Dispose()
-    End Sub
-
     Private Sub Login(ByVal userID As String, ParamArray passwords() As String)
-        _driver.Handlers("frmLogin") = Sub(f)
+        Driver.Handlers("frmLogin") = Sub(f)
                                            For Each pwd In passwords
                                                UiDriver.Find(Of TextBox)(f, "txtUserID").Text = userID
                                                UiDriver.Find(Of TextBox)(f, "txtPassword").Text = pwd
@@ -48,34 +39,34 @@ Public Class SystemTests
         Assert.True(GobalVar.ugSystem.bLogin)
         Assert.Contains("(OPERATOR)", Forms.MDIfrmAPMain.Text)
         Assert.Equal(Today.ToString("yyyy-MM-dd"), TestDb.Scalar("SELECT substr(LastLogin, 1, 10) FROM UserProfile WHERE UserID = 'OPER'"))
-        Assert.Empty(_driver.Messages)
+        Assert.Empty(Driver.Messages)
     End Sub
 
     <Fact>
     Public Sub Login_RefusesUnknownUsersWrongPasswordsAndBlocksAfterThree()
         Login("NOBODY", "X")
-        Assert.Contains(MC_INVALID_USER, _driver.Messages.Last())
+        Assert.Contains(MC_INVALID_USER, Driver.Messages.Last())
         Login("ADMIN", "WRONG1", "WRONG2", "WRONG3", "ADMIN")
-        Assert.Contains(MC_INVALID_USER, _driver.Messages(1))
-        Assert.Contains(MC_MANY_INVALID_LOGON, _driver.Messages(3))
-        Assert.Contains(MC_BLOCKED_USER, _driver.Messages(4))
+        Assert.Contains(MC_INVALID_USER, Driver.Messages(1))
+        Assert.Contains(MC_MANY_INVALID_LOGON, Driver.Messages(3))
+        Assert.Contains(MC_BLOCKED_USER, Driver.Messages(4))
         Assert.Equal(CStr(ACCESS_DENY), TestDb.Scalar("SELECT Access FROM UserProfile WHERE UserID = 'ADMIN'"))
         TestDb.Exec("UPDATE UserProfile SET Status = '1', Access = '1'")
         Login("ADMIN", "ADMIN")
-        Assert.Contains(MC_USERID_IN_USE, _driver.Messages.Last())
+        Assert.Contains(MC_USERID_IN_USE, Driver.Messages.Last())
     End Sub
 
     <Fact>
     Public Sub FirstLogin_AsksForANewPasswordAndStoresItsHash()
         TestDb.Exec("UPDATE UserProfile SET LastLogin = NULL")
-        _driver.Handlers("frmChgPwd") = Sub(f)
+        Driver.Handlers("frmChgPwd") = Sub(f)
                                             UiDriver.Find(Of TextBox)(f, "txtOldPwd").Text = "ADMIN"
                                             UiDriver.Find(Of TextBox)(f, "txtNewPwd").Text = "SECRET9"
                                             UiDriver.Find(Of TextBox)(f, "txtConfirmPwd").Text = "SECRET9"
                                             UiDriver.Find(Of Button)(f, "cmdOK").PerformClick()
                                         End Sub
         Login("ADMIN", "ADMIN")
-        Assert.Contains(MC_NEW_USERID, _driver.Messages(0))
+        Assert.Contains(MC_NEW_USERID, Driver.Messages(0))
         Assert.Equal(ModAP1.fnt01_Hash("ADMIN", "SECRET9"), TestDb.Scalar("SELECT Password FROM UserProfile WHERE UserID = 'ADMIN'"))
     End Sub
 
@@ -96,7 +87,7 @@ Public Class SystemTests
         ChangePassword("ADMIN", "NEWPW", "NEWPX")
         ChangePassword("ADMIN", "ADMIN", "ADMIN")
         Assert.Equal({MC_INVALID_PASSWORD, MC_SPACE_PASSWORD, MC_SHORT_PASSWORD, MC_MISMATCH_PASSWORD, MC_SAME_PASSWORD},
-                     _driver.Messages.Select(Function(m) {MC_INVALID_PASSWORD, MC_SPACE_PASSWORD, MC_SHORT_PASSWORD, MC_MISMATCH_PASSWORD, MC_SAME_PASSWORD}.First(Function(c) m.Contains(c))).ToArray())
+                     Driver.Messages.Select(Function(m) {MC_INVALID_PASSWORD, MC_SPACE_PASSWORD, MC_SHORT_PASSWORD, MC_MISMATCH_PASSWORD, MC_SAME_PASSWORD}.First(Function(c) m.Contains(c))).ToArray())
         ChangePassword("ADMIN", "NEWPW", "NEWPW")
         Assert.Equal(ModAP1.fnt01_Hash("ADMIN", "NEWPW"), TestDb.Scalar("SELECT Password FROM UserProfile WHERE UserID = 'ADMIN'"))
     End Sub
@@ -130,7 +121,7 @@ Public Class SystemTests
             f.txtRegKey.Text = key
             f.cmdOK.PerformClick()
         Next
-        Assert.Equal(3, _driver.Messages.Where(Function(m) m.Contains("The input registration key is invalid.")).Count())
+        Assert.Equal(3, Driver.Messages.Where(Function(m) m.Contains("The input registration key is invalid.")).Count())
         Assert.Equal("False", TestDb.Scalar("SELECT RegisteredFlag FROM SystemParameter"))
         Assert.False(GobalVar.ugSystem.bRegistered)
     End Sub
@@ -141,7 +132,7 @@ Public Class SystemTests
         Dim profile = Forms.frmUserProfile
         profile.Show()
         Dim input = Sub(id As String, name As String, pwd As String)
-                        _driver.Handlers("frmInputUser") = Sub(f)
+                        Driver.Handlers("frmInputUser") = Sub(f)
                                                                UiDriver.Find(Of TextBox)(f, "txtUserID").Text = id
                                                                UiDriver.Find(Of TextBox)(f, "txtUserName").Text = name
                                                                UiDriver.Find(Of TextBox)(f, "txtPassword").Text = pwd
@@ -155,7 +146,7 @@ Public Class SystemTests
         Assert.Equal(ModAP1.fnt01_Hash("CLERK", "PASS1"), TestDb.Scalar("SELECT Password FROM UserProfile WHERE UserID = 'CLERK'"))
         input("ADMIN", "DUPLICATE", "PASS1")
         profile.cmdAdd.PerformClick()
-        Assert.Contains(MC_USER_ALREADY_EXIST, _driver.Messages.Last())
+        Assert.Contains(MC_USER_ALREADY_EXIST, Driver.Messages.Last())
 
         profile.dgvProfile.ClearSelection()
         Dim row = profile.dgvProfile.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "CLERK")
@@ -168,12 +159,12 @@ Public Class SystemTests
         profile.dgvProfile.ClearSelection()
         profile.dgvProfile.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "ADMIN").Selected = True
         profile.cmdDelete.PerformClick()
-        Assert.Contains("Delete current user is prohibited.", _driver.Messages.Last())
+        Assert.Contains("Delete current user is prohibited.", Driver.Messages.Last())
 
         profile.dgvProfile.ClearSelection()
         profile.dgvProfile.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "CLERK").Selected = True
-        _driver.Answers.Enqueue("Yes")
-        _driver.Handlers("frmInputUser") = Sub(f) UiDriver.Find(Of Button)(f, "cmdOK").PerformClick()
+        Driver.Answers.Enqueue("Yes")
+        Driver.Handlers("frmInputUser") = Sub(f) UiDriver.Find(Of Button)(f, "cmdOK").PerformClick()
         profile.cmdDelete.PerformClick()
         Assert.Null(TestDb.Scalar("SELECT UserID FROM UserProfile WHERE UserID = 'CLERK'"))
     End Sub

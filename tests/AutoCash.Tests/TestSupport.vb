@@ -144,3 +144,25 @@ Public Module ProgramForms
         Return AUTOCASH.My.MyProject.Forms
     End Function
 End Module
+
+''' <summary>
+''' A test of the program's screens: a fresh registered database, a dialog driver and a folder of
+''' its own; the screens it left open are closed after it.
+''' </summary>
+Public MustInherit Class ScreenTest
+    Implements IDisposable
+    Protected ReadOnly Driver As New UiDriver()
+    Protected ReadOnly TempDir As String = Path.Combine(Path.GetTempPath(), "autocash-" & Guid.NewGuid().ToString("N"))
+
+    Protected Sub New()
+        TestDb.Fresh(registered:=True)
+        Directory.CreateDirectory(TempDir)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Name <> "MDIfrmAPMain").ToList()
+            f.Close()
+        Next
+        Driver.Dispose()
+    End Sub
+End Class

@@ -262,4 +262,22 @@ Err_Handler:
         s_Temp = "Error #" & Str(l_Errno) & " : " & s_Errmsg
         MsgBox(s_Temp, MsgBoxStyle.Exclamation, "System Error")
     End Sub
+    '######################################################################
+    'Function Name  : fnt_DesResultMessage
+    'Description    : The message for an AUTO3DES.clsDes return code, as ImportPAYfile shows it
+    'Parameters     : Return code (not 0)
+    'Return Value   : String
+    '######################################################################
+    Public Function fnt_DesResultMessage(ByVal n_Code As Short) As String
+        Select Case n_Code
+            Case 101
+                fnt_DesResultMessage = "source file not found."
+            Case 102
+                fnt_DesResultMessage = "source file invalid."
+            Case 201
+                fnt_DesResultMessage = "destination file path not found."
+            Case Else
+                fnt_DesResultMessage = "system error."
+        End Select
+    End Function
 End Module

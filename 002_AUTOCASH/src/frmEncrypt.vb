@@ -29,18 +29,11 @@ Friend Class frmEncrypt
         End If
         Dim objclsDes As New AUTO3DES.clsDes
         Dim sReturnCode As Short = objclsDes.encrypt(Trim(txtSourceFile.Text), Trim(txtDestFile.Text), "YOUR_DES_KEY")
-        Select Case sReturnCode
-            Case 0
-                MsgBox("File (" & Trim(txtDestFile.Text) & ") is encrypted successfully", vbInformation, "Encrypt File")
-                Me.Close()
-            Case 101
-                MsgBox("source file not found.")
-            Case 102
-                MsgBox("source file invalid.")
-            Case 201
-                MsgBox("destination file path not found.")
-            Case Else
-                MsgBox("system error.")
-        End Select
+        If sReturnCode = 0 Then
+            MsgBox("File (" & Trim(txtDestFile.Text) & ") is encrypted successfully", vbInformation, "Encrypt File")
+            Me.Close()
+        Else
+            MsgBox(fnt_DesResultMessage(sReturnCode))
+        End If
     End Sub
 End Class

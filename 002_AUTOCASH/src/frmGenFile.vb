@@ -8,7 +8,6 @@ Friend Class frmGenFile
     Inherits System.Windows.Forms.Form
 
     Dim nmTask As Short 'TASK_GEN_PAY or TASK_GEN_CGU
-    Dim smFileName As String 'APP or APC and the batch ID, as frmGenI2File names it
 
     Public Sub Display(ByVal nTask As Short)
         nmTask = nTask
@@ -30,13 +29,7 @@ Friend Class frmGenFile
         Loop
         clsDBHelper.CloseRecordset(rsBatch)
 
-        Dim rsSystem As ADODB.Recordset = clsDBHelper.ExecuteCommand("SELECT DefDirectory FROM SystemParameter")
-        txtPathname.Text = rsSystem.Fields("DefDirectory").Value & ""
-        clsDBHelper.CloseRecordset(rsSystem)
-        ' "<DEFAULT>" stands for the DATA folder under the application directory.
-        If UCase(txtPathname.Text) = "<DEFAULT>" Then
-            txtPathname.Text = My.Application.Info.DirectoryPath & "\DATA"
-        End If
+        txtPathname.Text = DefaultFolder()
         If cboBatchID.Items.Count > 0 Then cboBatchID.SelectedIndex = 0
     End Sub
 
@@ -45,14 +38,8 @@ Friend Class frmGenFile
         lblRef.Text = rsHeader.Fields("fpRef").Value & ""
         lblACNo.Text = rsHeader.Fields("fptmpacno").Value & ""
         lblTxType.Text = rsHeader.Fields("fpTxTypeDesc").Value & ""
-        ' Sundry (20) and salary (22) credits are APP files, the others APC files.
-        If Mid(rsHeader.Fields("fpPayCode").Value, 1, 2) = "20" Or Mid(rsHeader.Fields("fpPayCode").Value, 1, 2) = "22" Then
-            smFileName = "APP" & cboBatchID.Text
-        Else
-            smFileName = "APC" & cboBatchID.Text
-        End If
+        txtFileName.Text = BatchFileName(rsHeader.Fields("fpPayCode").Value & "", cboBatchID.Text) & IIf(nmTask = TASK_GEN_CGU, ".CGU", ".PY2")
         clsDBHelper.CloseRecordset(rsHeader)
-        txtFileName.Text = smFileName & IIf(nmTask = TASK_GEN_CGU, ".CGU", ".PY2")
     End Sub
 
     Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
@@ -103,6 +90,38 @@ Friend Class frmGenFile
         End If
     End Sub
 
+    ''' <summary>
+    ''' The destination folder of SystemParameter; "<DEFAULT>" stands for the DATA folder under the
+    ''' application directory.
+    ''' </summary>
+    Friend Shared Function DefaultFolder() As String
+        Dim rsSystem As ADODB.Recordset = clsDBHelper.ExecuteCommand("SELECT DefDirectory FROM SystemParameter")
+        DefaultFolder = rsSystem.Fields("DefDirectory").Value & ""
+        clsDBHelper.CloseRecordset(rsSystem)
+        If UCase(DefaultFolder) = "<DEFAULT>" Then DefaultFolder = My.Application.Info.DirectoryPath & "\DATA"
+    End Function
+
+    ''' <summary>
+    ''' Sundry (20) and salary (22) credits are APP files, the others APC files, as frmGenI2File names them.
+    ''' </summary>
+    Private Shared Function BatchFileName(ByVal sPayCode As String, ByVal sBatchID As String) As String
+        Return IIf(Mid(sPayCode, 1, 2) = "20" Or Mid(sPayCode, 1, 2) = "22", "APP", "APC") & sBatchID
+    End Function
+
+    ''' <summary>
+    ''' Writes the lines to a plain file beside the program, encrypts it into sFile with
+    ''' AUTO3DES.clsDes and removes the plain file; False, after its message, when that fails.
+    ''' </summary>
+    Friend Shared Function WriteEncrypted(ByVal lines As List(Of String), ByVal sFile As String) As Boolean
+        Dim sPlainFile As String = My.Application.Info.DirectoryPath & "\gentemp.tmp"
+        IO.File.WriteAllLines(sPlainFile, lines)
+        Dim objclsDes As New AUTO3DES.clsDes
+        Dim sReturnCode As Short = objclsDes.encrypt(sPlainFile, sFile, "YOUR_DES_KEY")
+        Kill(sPlainFile)
+        If sReturnCode <> 0 Then MsgBox(IIf(sReturnCode = 201, "destination file path not found.", "system error."))
+        Return sReturnCode = 0
+    End Function
+
     Private Sub ShowProgress(ByVal nDone As Integer, ByVal nTotal As Integer)
         ctlProgressBar.Maximum = Math.Max(nTotal, 1)
         ctlProgressBar.Value = Math.Min(nDone, ctlProgressBar.Maximum)
@@ -120,8 +139,7 @@ Friend Class frmGenFile
         Logger.GetInstance.WriteLog("GenPY2File start", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
         Dim rsHeader As ADODB.Recordset = clsDBHelper.ExecuteCommand("SELECT * FROM APHEADER WHERE fpfilename = ?", sBatchID)
         Dim rsDetail As ADODB.Recordset = clsDBHelper.ExecuteCommand("SELECT * FROM APDETAIL WHERE spfilename = ? ORDER BY SpAutoSeq", sBatchID)
-        Dim sPlainFile As String = My.Application.Info.DirectoryPath & "\py2temp.tmp"
-        Dim sFileName As String = IIf(Mid(rsHeader.Fields("fpPayCode").Value, 1, 2) = "20" Or Mid(rsHeader.Fields("fpPayCode").Value, 1, 2) = "22", "APP", "APC") & sBatchID
+        Dim sFileName As String = BatchFileName(rsHeader.Fields("fpPayCode").Value & "", sBatchID)
         Dim lines As New List(Of String)
         With rsHeader
             lines.Add(Cnv_To_String(.Fields("fpCode").Value & "", 1) & Cnv_To_String(.Fields("fpBankCode").Value & "", 3) &
@@ -143,15 +161,7 @@ Friend Class frmGenFile
         Loop
         clsDBHelper.CloseRecordset(rsDetail)
         clsDBHelper.CloseRecordset(rsHeader)
-        IO.File.WriteAllLines(sPlainFile, lines)
-
-        Dim objclsDes As New AUTO3DES.clsDes
-        Dim sReturnCode As Short = objclsDes.encrypt(sPlainFile, sFile, "YOUR_DES_KEY")
-        Kill(sPlainFile)
-        If sReturnCode <> 0 Then
-            MsgBox(IIf(sReturnCode = 201, "destination file path not found.", "system error."))
-            Return False
-        End If
+        If Not WriteEncrypted(lines, sFile) Then Return False
         clsDBHelper.ExecuteCommand("UPDATE APHEADER SET FPPOSTDATE = ? WHERE fpfilename = ?", sPostDate, sBatchID)
         Logger.GetInstance.WriteLog("GenPY2File end", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
         Return True

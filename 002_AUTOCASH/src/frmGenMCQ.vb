@@ -22,12 +22,7 @@ Friend Class frmGenMCQ
         Loop
         clsDBHelper.CloseRecordset(rsBatch)
 
-        Dim rsSystem As ADODB.Recordset = clsDBHelper.ExecuteCommand("SELECT DefDirectory FROM SystemParameter")
-        txtPathname.Text = rsSystem.Fields("DefDirectory").Value & ""
-        clsDBHelper.CloseRecordset(rsSystem)
-        If UCase(txtPathname.Text) = "<DEFAULT>" Then
-            txtPathname.Text = My.Application.Info.DirectoryPath & "\DATA"
-        End If
+        txtPathname.Text = frmGenFile.DefaultFolder()
         If cboBatchID.Items.Count > 0 Then cboBatchID.SelectedIndex = 0
     End Sub
 
@@ -96,15 +91,7 @@ Friend Class frmGenMCQ
         clsDBHelper.CloseRecordset(rsHeader)
         clsDBHelper.CloseRecordset(rsPayment)
 
-        Dim sPlainFile As String = My.Application.Info.DirectoryPath & "\mcqtemp.tmp"
-        IO.File.WriteAllLines(sPlainFile, lines)
-        Dim objclsDes As New AUTO3DES.clsDes
-        Dim sReturnCode As Short = objclsDes.encrypt(sPlainFile, sFile, "YOUR_DES_KEY")
-        Kill(sPlainFile)
-        If sReturnCode <> 0 Then
-            MsgBox(IIf(sReturnCode = 201, "destination file path not found.", "system error."))
-            Return False
-        End If
+        If Not frmGenFile.WriteEncrypted(lines, sFile) Then Return False
         clsDBHelper.ExecuteCommand("UPDATE BatchHeader SET genfile_cnt = genfile_cnt + 1, post_date = ? WHERE batch_id = ?", Today, sBatchID)
         Logger.GetInstance.WriteLog("GenMCQFile end", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
         Return True

@@ -355,16 +355,7 @@ Friend Class frmMaintMCQ
         Dim objclsDes As New AUTO3DES.clsDes
         Dim sReturnCode As Short = objclsDes.decrypt(sFileName, sDecFile, "YOUR_DES_KEY")
         If sReturnCode <> 0 Then
-            Select Case sReturnCode
-                Case 101
-                    MsgBox("source file not found.")
-                Case 102
-                    MsgBox("source file invalid.")
-                Case 201
-                    MsgBox("destination file path not found.")
-                Case Else
-                    MsgBox("system error.")
-            End Select
+            MsgBox(fnt_DesResultMessage(sReturnCode))
             Exit Sub
         End If
         Dim sLines() As String = IO.File.ReadAllLines(sDecFile)

@@ -75,10 +75,6 @@ Namespace JetStandIn
             MoveTo(Position + 1)
         End Sub
 
-        Public Sub MovePrevious()
-            MoveTo(Position - 1)
-        End Sub
-
         Public Sub AddNew()
             ReDim EditValues(Columns.Count - 1)
             ReDim EditChanged(Columns.Count - 1)
@@ -94,10 +90,6 @@ Namespace JetStandIn
                 EditValues = CType(Rows(Position).Clone(), Object())
                 ReDim EditChanged(Columns.Count - 1)
             End If
-        End Sub
-
-        Public Sub CancelUpdate()
-            CancelEdit()
         End Sub
 
         Private Sub CancelEdit()

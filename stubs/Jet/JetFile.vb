@@ -42,17 +42,13 @@ Namespace JetStandIn
         End Function
 
         ''' <summary>
-        ''' Jet SQL to SQLite: "+" next to a text literal joins text, # dates become text, True/False
-        ''' become 1/0. String literals are left alone.
+        ''' Jet SQL to SQLite: "+" next to a text literal joins text. String literals are left alone.
         ''' </summary>
         Public Function TranslateSql(ByVal sql As String) As String
             Dim parts As List(Of String) = SplitLiterals(sql)
             For i As Integer = 0 To parts.Count - 1
                 If Not parts(i).StartsWith("'") Then
                     Dim code As String = parts(i)
-                    code = Regex.Replace(code, "#(\d{1,4}[/-]\d{1,2}[/-]\d{1,4})#", Function(d) "'" & CDate(d.Groups(1).Value).ToString("yyyy-MM-dd") & "'")
-                    code = Regex.Replace(code, "\bTrue\b", "1", RegexOptions.IgnoreCase)
-                    code = Regex.Replace(code, "\bFalse\b", "0", RegexOptions.IgnoreCase)
                     If i > 0 AndAlso parts(i - 1).StartsWith("'") Then code = Regex.Replace(code, "^(\s*)\+", "$1||")
                     If i < parts.Count - 1 AndAlso parts(i + 1).StartsWith("'") Then code = Regex.Replace(code, "\+(\s*)$", "||$1")
                     parts(i) = code

@@ -17,7 +17,7 @@ Public Class ChequeTests
         Return d
     End Function
 
-    Private Function OpenBatch(ByVal batchID As String) As frmMaintMCQ
+    Private Function OpenChequeBatch(ByVal batchID As String) As frmMaintMCQ
         ModAPmain.sgCurFileName = batchID
         Forms.frmMaintMCQ.Display(2)
         Return Forms.frmMaintMCQ
@@ -47,7 +47,7 @@ Public Class ChequeTests
 
     <Fact>
     Public Sub Entries_AddWithLinesSaveAndAddNewEditAndDelete()
-        Dim f = OpenBatch("C0001")
+        Dim f = OpenChequeBatch("C0001")
         Driver.Handlers("frmInputTxnMCQ") = Sub(d)
                                                  FillPayment(d, "FIRST PAYEE", "100.50", 3, "INVOICE 1", "INVOICE 2")
                                                  UiDriver.Find(Of Button)(d, "cmdNext").PerformClick()
@@ -83,7 +83,7 @@ Public Class ChequeTests
 
     <Fact>
     Public Sub McqFile_GeneratedThenImportedIntoAnotherBatchGivesThePaymentsBack()
-        Dim f = OpenBatch("C0001")
+        Dim f = OpenChequeBatch("C0001")
         Driver.Handlers("frmInputTxnMCQ") = Sub(d)
                                                  FillPayment(d, "ANN LEE", "1234.56", 1, "LINE A", "LINE B")
                                                  UiDriver.Find(Of Button)(d, "cmdSave").PerformClick()
@@ -96,7 +96,7 @@ Public Class ChequeTests
         Assert.Equal("1", TestDb.Scalar("SELECT genfile_cnt FROM BatchHeader WHERE batch_id = 'C0001'"))
 
         TestDb.AddChequeBatch("C0002")
-        OpenBatch("C0002").ImportMCQfile(file)
+        OpenChequeBatch("C0002").ImportMCQfile(file)
         Assert.Equal(Payments("C0001")(0).Skip(1).Select(Function(v) CStr(v)).ToArray(), Payments("C0002")(0).Skip(1).Select(Function(v) CStr(v)).ToArray())
         Assert.Equal({"LINE A", "LINE B"}, Lines("C0002", 1))
         Assert.Equal(ValueDate().ToString("yyyy-MM-dd"), TestDb.Scalar("SELECT substr(value_date, 1, 10) FROM MCQ_txnDTPR WHERE batch_id = 'C0002'"))
@@ -130,7 +130,7 @@ Public Class ChequeTests
             """D"",""FIRST LINE""",
             """D"",""SECOND LINE""",
             """P"",""BAD PAYEE"","""",""ADDR 1"","""","""","""",""X"",""-5"",""" & vd & """,""ZZZ"","""",""R2"","""","""""})
-        OpenBatch("C0001").ImportTXTfile(file)
+        OpenChequeBatch("C0001").ImportTXTfile(file)
         Assert.Single(Payments("C0001"))
         Assert.Equal({"FIRST LINE", "SECOND LINE"}, Lines("C0001", 1))
         Assert.Equal("2", TestDb.Scalar("SELECT Status FROM ImportRptHeader"))
@@ -145,7 +145,7 @@ Public Class ChequeTests
                     "VALUES ('C0001', 1, '2027-01-04 00:00:00', 'HKD', 10, 'A', 'OWN', '', 'ADDR', '', '', '', 'L', '', '', 'HLD', '', 0)," &
                     "('C0002', 7, '2027-01-04 00:00:00', 'HKD', 20, 'B', 'COPIED', '', 'ADDR', '', '', '', 'O', '', '', 'MAP', '', 1)")
         TestDb.Exec("INSERT INTO MCQ_txnDTRD (batch_id, pay_seq_no, rec_seq_no, line_type_ind, format_type, details) VALUES ('C0002', 7, 1, '', '', 'COPIED LINE')")
-        OpenBatch("C0001").ImportBatch("C0002")
+        OpenChequeBatch("C0001").ImportBatch("C0002")
         Assert.Equal({"1", "2"}, Payments("C0001").Select(Function(r) CStr(r(0))).ToArray())
         Assert.Equal("COPIED", Payments("C0001")(1)(1))
         Assert.Equal({"COPIED LINE"}, Lines("C0001", 2))

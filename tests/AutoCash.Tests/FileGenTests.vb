@@ -13,12 +13,6 @@ Public Class FileGenTests
             .Select(Function(r) String.Join("|", r)).ToArray()
     End Function
 
-    Private Function OpenBatch(ByVal batchID As String) As frmMaintenance
-        ModAPmain.sgCurFileName = batchID
-        Forms.frmMaintenance.Display(2)
-        Return Forms.frmMaintenance
-    End Function
-
     <Fact>
     Public Sub Py2_GeneratedThenImportedIntoAnotherBatchGivesTheSameEntries()
         TestDb.AddPaymentBatch("B0001", "20", {"PAYEE ONE", "016-001-1111111", "1234.50", "REF ONE"}, {"PAYEE TWO", "052-002-22222222", "DELETE", "REF TWO"})

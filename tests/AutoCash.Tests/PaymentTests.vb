@@ -4,12 +4,6 @@ Imports AUTOCASH
 Public Class PaymentTests
     Inherits ScreenTest
 
-    Private Function OpenBatch(ByVal batchID As String) As frmMaintenance
-        ModAPmain.sgCurFileName = batchID
-        Forms.frmMaintenance.Display(2)
-        Return Forms.frmMaintenance
-    End Function
-
     Private Function Entries(ByVal batchID As String) As List(Of Object())
         Return TestDb.Rows("SELECT SpACName, SptmpACNo, SpAmtDesc, spAmount, SpPayRef FROM APDETAIL WHERE SpFileName = ? ORDER BY SpAutoSeq", batchID)
     End Function

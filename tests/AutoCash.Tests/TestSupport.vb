@@ -159,6 +159,13 @@ Public MustInherit Class ScreenTest
         Directory.CreateDirectory(TempDir)
     End Sub
 
+    ''' <summary>The payment batch's maintenance screen (edit), as Batch > Open opens it.</summary>
+    Friend Function OpenBatch(ByVal batchID As String) As AUTOCASH.frmMaintenance
+        AUTOCASH.ModAPmain.sgCurFileName = batchID
+        Forms.frmMaintenance.Display(2)
+        Return Forms.frmMaintenance
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Name <> "MDIfrmAPMain").ToList()
             f.Close()

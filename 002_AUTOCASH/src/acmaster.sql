@@ -69,7 +69,7 @@ CREATE TABLE ImportRptDetail (
 
 CREATE TABLE UserProfile (
     UserID TEXT(20) COLLATE NOCASE PRIMARY KEY, UserName TEXT(50) COLLATE NOCASE, Grading TEXT(1) COLLATE NOCASE,
-    Status TEXT(1) COLLATE NOCASE, Password TEXT(64), Access TEXT(1) COLLATE NOCASE, LastLogin DATETIME, CreationDate DATETIME);
+    Status TEXT(1) COLLATE NOCASE DEFAULT '0', Password TEXT(64), Access TEXT(1) COLLATE NOCASE, LastLogin DATETIME, CreationDate DATETIME);
 
 -- Not registered, no function licensed; <DEFAULT> is the DATA folder beside the program.
 INSERT INTO SystemParameter (RegCompanyName, RegKey, DefFilename, DefACName, DefACNo, DefRef, DefPayCode, DefCustName1, DefCustName2, DefDirectory)

@@ -1039,8 +1039,10 @@ Friend Class frmMaintenance
 
         FileClose(1)
 
+        APDetailRecordSet.OpenRecordset(DAO.RecordsetTypeEnum.dbOpenDynaset)
         MDIfrmAPMain.Message("The number of records imported = " & CShort(nCnt1))
         CalculateTotal()
+        BindGridView(APDetailRecordSet)
 
         Logger.GetInstance.WriteLog("ImportCGUDDfile end ", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
     End Sub

@@ -57,8 +57,10 @@ Public Class FileGenTests
         gen.txtPathname.Text = TempDir
         gen.cmdOK.PerformClick()
         TestDb.AddPaymentBatch("D0002", "08")
-        OpenBatch("D0002").ImportCGUDDfile(Path.Combine(TempDir, "APCD0001.CGU"))
+        Dim batch = OpenBatch("D0002")
+        batch.ImportCGUDDfile(Path.Combine(TempDir, "APCD0001.CGU"))
         Assert.Equal({"DEBTOR ONE|016-001-1111111|000000099.99|DREF1", "DEBTOR TWO|016-003-3333333|000012345.60|DREF2"}, Entries("D0002"))
+        Assert.Equal(2, batch.dgvAmount.Rows.Count)
         Assert.Equal("12445.59", TestDb.Scalar("SELECT sum(spAmount) FROM APDETAIL WHERE SpFileName = 'D0002'"))
     End Sub
 

@@ -144,6 +144,10 @@ Public Class SystemTests
         input("CLERK", "CLERK ONE", "PASS1")
         profile.cmdAdd.PerformClick()
         Assert.Equal(ModAP1.fnt01_Hash("CLERK", "PASS1"), TestDb.Scalar("SELECT Password FROM UserProfile WHERE UserID = 'CLERK'"))
+        Login("clerk", "PASS1")
+        Assert.Equal("CLERK", ModAPmain.sgCurUserID)
+        Assert.Contains(MC_NEW_USERID, Driver.Messages.Last())
+        ModAPmain.sgCurUserID = "ADMIN"
         input("ADMIN", "DUPLICATE", "PASS1")
         profile.cmdAdd.PerformClick()
         Assert.Contains(MC_USER_ALREADY_EXIST, Driver.Messages.Last())

@@ -342,13 +342,8 @@ namespace AUTO3DES
                 if (obj == null)
                     return string.Empty;
 
-                // Replaces the process-wide Json.NET default settings on each call, so every other
-                // JsonConvert call in the process also writes enums as strings.
-                JsonConvert.DefaultSettings = () => new JsonSerializerSettings
-                {
-                    Converters = new List<JsonConverter> { new StringEnumConverter() }
-                };
-                return JsonConvert.SerializeObject(obj);
+                // Enums are written as strings, for this call only.
+                return JsonConvert.SerializeObject(obj, new StringEnumConverter());
             }
             catch (Exception ex)
             {
@@ -365,16 +360,16 @@ namespace AUTO3DES
         [MethodImpl(MethodImplOptions.Synchronized)]
         private StreamWriter ReturnStreamWriter(string file)
         {
-            // Retries opening with no limit and yields the thread between attempts, so a file that
-            // stays locked blocks the caller indefinitely.
-            while (true)
+            // Retries opening up to 100 times and yields the thread between attempts; a file that
+            // stays locked then gives its error to WriteFile, which returns false.
+            for (int tries = 1; ; tries++)
             {
                 try
                 {
                     // Append mode creates the file when it does not exist.
                     return (new StreamWriter(new FileStream(file, FileMode.Append, FileAccess.Write, FileShare.Write)));
                 }
-                catch
+                catch when (tries < 100)
                 {
                     Thread.Sleep(0);
                     continue;

@@ -30,7 +30,7 @@ Public Class Logger
     ''' <summary>
     ''' This gives the Windows thread id, not the managed thread id.
     ''' </summary>
-    Declare Function GetCurrentThreadId Lib "kernel32" Alias "GetCurrentThreadId" () As Long
+    Declare Function GetCurrentThreadId Lib "kernel32" Alias "GetCurrentThreadId" () As Integer
 #End Region
 #Region "structure"
     Structure MsgPackInfo
@@ -105,6 +105,14 @@ Public Class Logger
     Private Sub New()
         InitalConfig()
         _LogFileName = GetLogFileName()
+        ' Entries still buffered when the process exits are written by one last entry, which makes
+        ' the count reach MaxBufferCount.
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub(sender, e)
+                                                            If BufferCount > 0 Then
+                                                                MaxBufferCount = BufferCount + 1
+                                                                WriteLog("Logger buffer written at process exit")
+                                                            End If
+                                                        End Sub
     End Sub
     ''' <summary>
     ''' The mutex guards the lazy creation so that concurrent first callers end up sharing a single
@@ -147,25 +155,28 @@ Public Class Logger
 
     <System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)>
     Public Function WriteLog(ByVal DataCol As Hashtable, Optional eLogType As LogType = LogType.Trace) As Boolean
+        Dim bOk As Boolean = DataCol.Count > 0
         If DataCol.Count > 0 Then
             Dim kys = DataCol.Keys
             For Each key In kys
                 Dim obj = DataCol.Item(key)
                 Select Case TypeName(obj)
-                    Case "String"
-                        ' The key and value are joined with no separator. DataSets and other
-                        ' objects instead write the key on one line and their XML on the next.
-                        WriteLog(key.ToString() & CStr(obj), eLogType)
+                    Case "String", "Nothing"
+                        ' The key and value are joined with no separator; a key whose value is
+                        ' Nothing is written alone. DataSets and other objects instead write the
+                        ' key on one line and their XML on the next.
+                        bOk = WriteLog(key.ToString() & CStr(obj), eLogType) And bOk
                     Case "DataSet"
                         Dim Ds As DataSet = CType(obj, DataSet)
-                        WriteLog(key.ToString(), eLogType)
-                        WriteLog(Ds.GetXml(), eLogType)
+                        bOk = WriteLog(key.ToString(), eLogType) And bOk
+                        bOk = WriteLog(Ds.GetXml(), eLogType) And bOk
                     Case Else
-                        WriteLog(key.ToString(), eLogType)
-                        WriteLog(ObjToXml(obj), eLogType)
+                        bOk = WriteLog(key.ToString(), eLogType) And bOk
+                        bOk = WriteLog(ObjToXml(obj), eLogType) And bOk
                 End Select
             Next
         End If
+        Return bOk
     End Function
 
     <System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)>
@@ -295,15 +306,17 @@ Public Class Logger
 
     <System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)>
     Private Function ReturnStreamWriter() As StreamWriter
-        ' Opening is retried until it succeeds. Sleep(0) gives up the rest of the time slice
-        ' between attempts.
+        ' Opening is tried up to 100 times. Sleep(0) gives up the rest of the time slice between
+        ' attempts; the last error goes to WriteFile, which returns False.
+        Dim nTry As Integer = 1
         While True
             Try
                 '//Add share mode, support multi-thread process file simultaneous read and write.
                 Dim fs As FileStream = New FileStream(_LogFileName, FileMode.Append, FileAccess.Write, FileShare.Write)
                 Dim sw As StreamWriter = New StreamWriter(fs)
                 Return sw
-            Catch ex As Exception
+            Catch ex As Exception When nTry < 100
+                nTry = nTry + 1
                 Thread.Sleep(0)
             End Try
         End While
@@ -456,7 +469,8 @@ Public Class Logger
     End Function
     <System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)>
     Private Function GetReplaceChar(ByVal Value As String) As String
-        If Value.LastIndexOf("_") < 0 Then
+        ' Only an underscore in the file name counts, not one in the folder path.
+        If Value.LastIndexOf("_") <= Value.LastIndexOf("") Then
             Return String.Empty
         Else
             Return Value.Substring(Value.LastIndexOf("_"))
@@ -474,7 +488,7 @@ Public Class Logger
         Dim mybyte() As Byte = ms.GetBuffer()
         ' The bytes are decoded as ASCII, so characters outside ASCII come out as '?'.
         Dim aa As ASCIIEncoding = New ASCIIEncoding()
-        Dim mychar() As Char = aa.GetChars(mybyte, 0, mybyte.Length)
+        Dim mychar() As Char = aa.GetChars(mybyte, 0, CInt(ms.Length))
         ' Only the first character of CrLf, the carriage return, is kept. Each CR and the
         ' character after it become null characters, which keeps the XML on one log line.
         Dim o As Char = ControlChars.CrLf

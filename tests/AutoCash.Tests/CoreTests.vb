@@ -58,6 +58,35 @@ Public Class CoreTests
         Dim logFile = Directory.GetFiles(Folder(), "*.log", SearchOption.AllDirectories).OrderByDescending(Function(f) File.GetLastWriteTime(f)).First()
         Dim line = File.ReadAllLines(logFile).Last(Function(l) l.Contains("core test entry"))
         Assert.Matches("^\[\d{8} [\d:]+\]\[Trace\]\[\d+\]", line)
+        Assert.True(logger.WriteLog(New Collections.Hashtable From {{"KEY WITHOUT VALUE", Nothing}, {"KEY ", "AND VALUE"}}))
+        Assert.True(logger.WriteLog(CObj(20261215)))
+        Dim lines = File.ReadAllLines(logFile)
+        Assert.Contains("[KEY WITHOUT VALUE]", lines.Last(Function(l) l.Contains("KEY WITHOUT VALUE")))
+        Assert.EndsWith("<int>20261215</int>]", lines.Last(Function(l) l.Contains("<int>20261215</int>")))
+    End Sub
+
+    <Fact>
+    Public Sub Logger_RollsOverInsideAFolderWithAnUnderscoreAndGivesUpOnAFileItCannotOpen()
+        Dim logger = AUTOCASH.Logger.GetInstance()
+        Dim savedPath = logger.LogPath
+        Dim dir = Path.Combine(Path.GetTempPath(), "log_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Try
+            Using full = File.Create(Path.Combine(dir, Today.ToString("yyyyMMdd") & ".log"))
+                full.SetLength(10240001)
+            End Using
+            logger.LogPath = dir
+            Assert.True(logger.WriteLog("rolled over entry"))
+            Assert.Contains("rolled over entry", File.ReadAllText(Path.Combine(dir, Today.ToString("yyyyMMdd") & "_1.log")))
+
+            logger.LogPath = Path.Combine(dir, "blocked")
+            Directory.CreateDirectory(Path.Combine(dir, "blocked", Today.ToString("yyyyMMdd") & ".log"))
+            Dim write = Threading.Tasks.Task.Run(Function() logger.WriteLog("entry that cannot be written"))
+            Assert.True(write.Wait(10000), "the logger kept retrying")
+            Assert.False(write.Result)
+        Finally
+            logger.LogPath = savedPath
+        End Try
     End Sub
 
     Private Function Folder() As String

@@ -27,4 +27,16 @@ Public Class DesTests
         Assert.Equal(102S, des.decrypt(plain, Path.Combine(_dir, "out.txt"), "YOUR_DES_KEY"))
         Assert.Equal(201S, des.encrypt(plain, Path.Combine(_dir, "nofolder", "out.py2"), "YOUR_DES_KEY"))
     End Sub
+
+    <Fact>
+    Public Sub Encrypt_GoesOnWhileItsLogFileIsHeldByAnotherWriter()
+        Dim plain = Path.Combine(_dir, "held.txt")
+        File.WriteAllText(plain, "some payment lines")
+        ' The log file's name as AUTO3DES builds it.
+        Using held As New FileStream("C:\cymerex\ATUO3DES\\" & Today.ToString("yyyyMMdd") & ".log", FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+            Dim run = Threading.Tasks.Task.Run(Function() New AUTO3DES.clsDes().encrypt(plain, Path.Combine(_dir, "held.py2"), "YOUR_DES_KEY"))
+            Assert.True(run.Wait(10000), "the log kept retrying")
+            Assert.Equal(0S, run.Result)
+        End Using
+    End Sub
 End Class

@@ -584,9 +584,11 @@ Friend Class frmMaintenance
             sACNoX = CStr(SP_REC.SP_BKNO) & "-" & CStr(SP_REC.SP_BRNO) & "-" & CStr(SP_REC.SP_ACNO)
             ' PAY_AMT is ten digits with two implied decimals: the first eight are whole units and
             ' the last two are cents. For example, "0000123450" becomes CDec("00001234") = 1234,
-            ' then "1234" & "." & "50" gives "1234.50". CDec drops the leading zeros.
+            ' then "1234" & "." & "50" gives "1234.50". CDec drops the leading zeros. A field that
+            ' is not a number, such as DELETE, is checked as it stands.
+            sAmount1 = Trim(CStr(SP_REC.PAY_AMT))
             sAmount1 = CStr(CDec(Mid(CStr(SP_REC.PAY_AMT) & "", 1, 8))) & "." & Mid(CStr(SP_REC.PAY_AMT) & "", 9, 2)
-            Ok_OK = IsValidTxRec(sACNoX, CStr(SP_REC.SP_ACNAM), sAmount1, CStr(SP_REC.SP_REF), sRejReason)
+            Ok_OK = IsValidTxRec(sACNoX, CStr(SP_REC.SP_ACNAM), sAmount1, Trim(CStr(SP_REC.PAY_ID) & CStr(SP_REC.PAY_IDC)), sRejReason)
 
             If Ok_OK Then
 
@@ -757,6 +759,7 @@ Friend Class frmMaintenance
         If Val(CStr(FP_REC.PY_CD)) <> Val(lblCode.Text) Then
             If MsgBox("Transaction type mismatch. Proceed or not?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Import Data") = MsgBoxResult.No Then
                 FileClose(1)
+                If Dir(sEncFile, FileAttribute.Normal) <> "" Then Kill(sEncFile)
                 Me.Cursor = System.Windows.Forms.Cursors.Default
                 Exit Sub
             End If
@@ -793,6 +796,7 @@ Friend Class frmMaintenance
             Dim sName, sAcNumber, sAmount, sDef As String
             sName = CStr(SP_REC.SP_ACNAM) & ""
             sAcNumber = CStr(SP_REC.SP_BKNO) & "-" & CStr(SP_REC.SP_BRNO) & "-" & CStr(SP_REC.SP_ACNO)
+            sAmount = Trim(CStr(SP_REC.PAY_AMT))
             sAmount = CStr(CDec(Mid(CStr(SP_REC.PAY_AMT) & "", 1, 8))) & "." & Mid(CStr(SP_REC.PAY_AMT) & "", 9, 2)
             sDef = Trim(CStr(SP_REC.PAY_ID) & CStr(SP_REC.PAY_IDC))
             Ok_OK = IsValidTxRec(sAcNumber, sName, sAmount, sDef, sRejReason)
@@ -940,7 +944,7 @@ Friend Class frmMaintenance
 
         ' This compares the code as text, so the trimmed code must be exactly "08".
         If Trim(lblCode.Text) <> "08" Then
-            MsgBox("Transaction type mismatch, vbExclamation, MT_TXTYPE_MISMATCH")
+            MsgBox("Transaction type mismatch", vbExclamation, MT_TXTYPE_MISMATCH)
             FileClose(1)
             Exit Sub
         End If
@@ -992,6 +996,10 @@ Friend Class frmMaintenance
         Dim sHolderID2 As String
 
         While Not EOF(1)
+            If Err.Number <> 0 Then
+                Logger.GetInstance.WriteLog(Err.Description, LogType.Error, "", "", "", EntryStatus.PROCESS, "")
+                Err.Clear()
+            End If
             'Hardcode on the field positions
             sBuffer = LineInput(1)
             ' Detail layout (1-based): bank 1-3, branch 4-6, account 7-37, holder 38-177,
@@ -1033,7 +1041,7 @@ Friend Class frmMaintenance
 
             APDetailRecordSet.MoveNext()
 
-            nCnt1 = nCnt1 + 1
+            If Err.Number = 0 Then nCnt1 = nCnt1 + 1
 
         End While
 
@@ -1072,6 +1080,7 @@ Friend Class frmMaintenance
             dbACMASTER.Execute("UPDATE TEMPDETAIL SET spFileName = '" & GobalFn1.fnt_TailorSingleQuote(ModAPmain.sgCurFileName) & "'")
             dbACMASTER.Execute("INSERT INTO APDETAIL SELECT * FROM TEMPDETAIL")
 
+            clsDBHelper.CloseDAORecordSet(APDetailRecordSet)
             APDetailRecordSet = clsDBHelper.GetDAORecordset(APDetailSql)
             APDetailRecordSet.OpenRecordset(DAO.RecordsetTypeEnum.dbOpenDynaset)
 
@@ -1093,6 +1102,7 @@ Friend Class frmMaintenance
             dbEngine = Nothing
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error")
             Logger.GetInstance.WriteLog("ImportBatch:" + ex.ToString(), LogType.Error, "", "", "", EntryStatus.PROCESS, "")
 
         End Try
@@ -1398,6 +1408,8 @@ Friend Class frmMaintenance
 
         If sAmount = "" Then
             sMsg = "Missing Amount"
+        ElseIf sAmount = "DELETE" Then
+            ' The DELETE marker is stored with an amount of 0, for "Delete Amount" to remove.
         ElseIf Not IsNumeric(sAmount) Then
             sMsg = "Invalid Amount"
         ElseIf CDec(sAmount) = 0 Then
@@ -1689,9 +1701,9 @@ Friend Class frmMaintenance
     End Sub
 
     ''' <summary>
-    ''' A double-click acts like Edit and goes through the same selection checks.
+    ''' A double-click acts like Edit, when Edit is enabled, and goes through the same selection checks.
     ''' </summary>
     Private Sub dgvAmount_CellMouseDoubleClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgvAmount.CellMouseDoubleClick
-        cmdEdit_Click(cmdEdit, New System.EventArgs())
+        If cmdEdit.Enabled Then cmdEdit_Click(cmdEdit, New System.EventArgs())
     End Sub
 End Class

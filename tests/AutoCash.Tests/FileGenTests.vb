@@ -25,7 +25,13 @@ Public Class FileGenTests
         Assert.Contains(Driver.Messages, Function(m) m.Contains("is generated successfully"))
         Assert.Equal(PostDate().Replace("/", ""), TestDb.Scalar("SELECT fpPostDate FROM APHEADER WHERE fpFileName = 'B0001'"))
 
-        TestDb.AddPaymentBatch("B0002", "20")
+        ' A salary batch: the type differs, and declining leaves no decrypted copy behind.
+        TestDb.AddPaymentBatch("B0002", "22")
+        Driver.Answers.Enqueue("No")
+        Driver.Answers.Enqueue("Yes")
+        OpenBatch("B0002").ImportPAYfile(Path.Combine(TempDir, "APPB0001.PY2"))
+        Assert.Empty(Entries("B0002"))
+        Assert.False(File.Exists(Path.Combine(TestDb.Folder, "aptemp.tmp")))
         OpenBatch("B0002").ImportPAYfile(Path.Combine(TempDir, "APPB0001.PY2"))
         Assert.Equal(Entries("B0001"), Entries("B0002"))
     End Sub

@@ -70,6 +70,23 @@ Public Class PaymentTests
     End Sub
 
     <Fact>
+    Public Sub Enquiry_ADoubleClickOpensNoEntry()
+        TestDb.AddPaymentBatch("B0001", "20", {"PAYEE", "016-001-111111", "1.00", "R"})
+        ModAPmain.sgCurFileName = "B0001"
+        Forms.frmMaintenance.Display(4)
+        Dim f = Forms.frmMaintenance
+        Dim opened As Boolean = False
+        Driver.Handlers("frmInputTxn") = Sub(d)
+                                              opened = True
+                                              d.Close()
+                                          End Sub
+        GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+            .Invoke(f.dgvAmount, {New DataGridViewCellMouseEventArgs(3, 0, 1, 1, New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))})
+        Assert.False(f.cmdEdit.Enabled)
+        Assert.False(opened)
+    End Sub
+
+    <Fact>
     Public Sub Search_FindsByEachFieldAndSaysWhenNothingMatches()
         TestDb.AddPaymentBatch("B0001", "20", {"ALPHA", "016-001-111111", "10.00", "RA"}, {"BRAVO", "052-001-222222", "20.00", "RB"})
         Dim f = OpenBatch("B0001")
@@ -92,11 +109,13 @@ Public Class PaymentTests
         IO.File.WriteAllLines(file, {
             """B0001"",""20"",""016-001-123456789"",""ACME LTD"",""BATCH B0001""",
             """016-001-1111111"",""GOOD PAYEE"",""150.25"",""INV1""",
-            """016-001-12"",""BAD PAYEE"",""0"",""INV2"""})
+            """016-001-12"",""BAD PAYEE"",""0"",""INV2""",
+            """016-001-3333333"",""DELETED PAYEE"",""DELETE"",""INV3"""})
         OpenBatch("B0001").ImportTXTfile(file)
         Dim rows = Entries("B0001")
-        Assert.Equal(1, rows.Count)
+        Assert.Equal(2, rows.Count)
         Assert.Equal("150.25", rows(0)(2))
+        Assert.Equal({"DELETE", "0"}, {rows(1)(2), rows(1)(3)})
         Assert.Equal("2", TestDb.Scalar("SELECT Status FROM ImportRptHeader"))
         Assert.Equal("1", TestDb.Scalar("SELECT RejectCount FROM ImportRptHeader"))
         Assert.Equal("Invalid A/C Number; Amount cannot be zero", TestDb.Scalar("SELECT RejectReason FROM ImportRptDetail"))
@@ -106,19 +125,26 @@ Public Class PaymentTests
     Public Sub ImportRules_DhbAmountsHaveTwoImpliedDecimalsAndAllRejectedMeansStatus3()
         TestDb.AddPaymentBatch("B0001", "22")
         Dim dhb = Path.Combine(TempDir, "old.dhb")
-        Dim detail = Function(name As String, amount As String) "D" & "REF1".PadRight(12) & name.PadRight(140) & "016" & "001" & "123456789".PadRight(31) & amount & "0101" & Space(6) & "REF1"
+        Dim detail = Function(name As String, amount As String, payID As String) "D" & payID.PadRight(12) & name.PadRight(140) & "016" & "001" & "123456789".PadRight(31) & amount & "0101" & Space(6) & "REF1"
         IO.File.WriteAllLines(dhb, {"P016001" & "123456789".PadRight(31) & "22 " & "BATCH B0001 " & "01012027" & " " & "APPB0001" & "00001" & "00000012345" & "0000000" & "000000000000" & "ACME LTD",
-                                    detail("DHB PAYEE", "0000123450")})
+                                    detail("DHB PAYEE", "0000123450", "REF1")})
         Dim f = OpenBatch("B0001")
         f.ImportDHBfile(dhb)
         Assert.Equal("1234.50", Entries("B0001")(0)(2))
         Assert.Equal("1", TestDb.Scalar("SELECT Status FROM ImportRptHeader"))
 
-        IO.File.WriteAllLines(dhb, {IO.File.ReadAllLines(dhb)(0), detail("BAD ""NAME""", "0000123450")})
+        IO.File.WriteAllLines(dhb, {IO.File.ReadAllLines(dhb)(0), detail("BAD ""NAME""", "0000123450", "REF1")})
         f.ImportDHBfile(dhb)
         Assert.Equal("3", TestDb.Scalar("SELECT Status FROM ImportRptHeader"))
         Assert.Equal("No valid record", TestDb.Scalar("SELECT RejectReason FROM ImportRptHeader"))
         Assert.Contains("char is not acceptable", TestDb.Scalar("SELECT RejectReason FROM ImportRptDetail"))
+
+        ' The amount is checked on its own line, and the reference checked is the one stored.
+        IO.File.WriteAllLines(dhb, {IO.File.ReadAllLines(dhb)(0), detail("GOOD PAYEE", "0000000100", "REF2"),
+                                    detail("NOT A NUMBER", "ABCDEFGHIJ", "REF3"), detail("BAD PAY ID", "0000000100", "REF#4")})
+        f.ImportDHBfile(dhb)
+        Assert.Equal({"Invalid Amount", "Invalid Reference (""#"" char is not acceptable)"},
+                     TestDb.Rows("SELECT RejectReason FROM ImportRptDetail ORDER BY [LineNo]").Select(Function(r) CStr(r(0))).ToArray())
     End Sub
 
     <Fact>

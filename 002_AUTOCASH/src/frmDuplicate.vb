@@ -35,8 +35,8 @@ Friend Class frmDuplicate
 	End Sub
 	
 	Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
+        Dim DBRev As DAO.Database = Nothing
         Try
-            Dim DBRev As DAO.Database
             ' With no batches loaded there is nothing to copy, and the form closes.
             If tblAPHeader.Recordset.RecordCount = 0 Then
                 MsgBox("No record in the system.", MsgBoxStyle.Exclamation, "No Record")
@@ -88,7 +88,7 @@ Friend Class frmDuplicate
                                      FieldText(.Fields("fpBankCode").Value) & "', '" & FieldText(.Fields("fpBranchCode").Value) & "', '" & FieldText(.Fields("fpAcNo").Value) & "', '" & FieldText(.Fields("fpPayCode").Value) & "', '" & _
                                      GobalFn1.fnt_TailorSingleQuote(txtNewBatchName.Text) & "', '" & _
                                      FieldText(.Fields("fpPostDate").Value) & "', '" & FieldText(.Fields("fpTxCount").Value) & "', '" & FieldText(.Fields("fpTxAmt").Value) & "', '" & _
-                                     GobalFn1.fnt_TailorSingleQuote(CStr(.Fields("fpCompName").Value)) & "', '" & _
+                                     FieldText(.Fields("fpCompName").Value) & "', '" & _
                                      FieldText(.Fields("fpTxTypeDesc").Value) & "', '" & FieldText(.Fields("fpDelAmtCnt").Value) & "') ")
                                                                     
                                     ' The order matters. Clearing first keeps rows from an earlier
@@ -110,9 +110,9 @@ Friend Class frmDuplicate
 
                                     DBRev.Execute("INSERT INTO BatchHeader (batch_id, batch_name, cust_name1, cust_name2, bank_id, branch_code, ccy_code, acct_no, acct_name, txn_type, last_update_by, last_update_date ,post_date ,txn_cnt, txn_amt, txn_del_amt_cnt, genfile_cnt, field1, field2) " & _
                                      "Values ('" & GobalFn1.fnt_TailorSingleQuote(txtNewBatchID.Text) & "', '" & GobalFn1.fnt_TailorSingleQuote(txtNewBatchName.Text) & "', " & _
-                                     "'" & GobalFn1.fnt_TailorSingleQuote(CStr(.Fields("CUST_NAME1").Value())) & "', '" & FieldText(.Fields("CUST_NAME2").Value) & "', '" & FieldText(.Fields("BANK_ID").Value) & "', '" & _
+                                     "'" & FieldText(.Fields("CUST_NAME1").Value) & "', '" & FieldText(.Fields("CUST_NAME2").Value) & "', '" & FieldText(.Fields("BANK_ID").Value) & "', '" & _
                                      FieldText(.Fields("branch_code").Value) & "', '" & FieldText(.Fields("CCY_CODE").Value) & "', '" & FieldText(.Fields("ACCT_NO").Value) & "', '" & _
-                                     GobalFn1.fnt_TailorSingleQuote(CStr(.Fields("acct_name").Value())) & "', '" & _
+                                     FieldText(.Fields("acct_name").Value) & "', '" & _
                                      FieldText(.Fields("txn_type").Value) & "', '" & FieldText(.Fields("last_update_by").Value) & "', '" & FieldText(.Fields("last_update_date").Value) & "', '" & _
                                      FieldText(.Fields("post_date").Value) & "', '" & FieldText(.Fields("txn_cnt").Value) & "', '" & FieldText(.Fields("txn_amt").Value) & "', '" & _
                                      FieldText(.Fields("txn_del_amt_cnt").Value) & "', '" & FieldText(.Fields("genfile_cnt").Value) & "', '" & FieldText(.Fields("field1").Value) & "', '" & _
@@ -132,9 +132,9 @@ Friend Class frmDuplicate
                                             ' the new batch ID.
                                             DBRev.Execute("INSERT INTO MCQ_txnDTPR (batch_id, pay_seq_no, value_date, txn_ccy, txn_amt, cust_ref, bene_name1, bene_name2, bene_addr1, bene_addr2, bene_addr3, bene_addr4 ,bene_addr_flag ,email, fax_no, sub_fmt_id, disb_mth, pick_up_loc, rd_cnt, field1, field2) " & _
                                              "Values ('" & GobalFn1.fnt_TailorSingleQuote(txtNewBatchID.Text) & "', '" & FieldText(.Fields("pay_seq_no").Value) & "', '" & FieldText(.Fields("VALUE_DATE").Value) & "', '" & FieldText(.Fields("TXN_CCY").Value) & "', '" & _
-                                             FieldText(.Fields("txn_amt").Value) & "', '" & GobalFn1.fnt_TailorSingleQuote(CStr(.Fields("CUST_REF").Value())) & "', '" & GobalFn1.fnt_TailorSingleQuote(CStr(.Fields("BENE_NAME1").Value())) & "', '" & GobalFn1.fnt_TailorSingleQuote(CStr(.Fields("BENE_NAME2").Value())) & "', '" & _
-                                             GobalFn1.fnt_TailorSingleQuote(CStr(.Fields("BENE_ADDR1").Value())) & "', '" & GobalFn1.fnt_TailorSingleQuote(CStr(.Fields("BENE_ADDR2").Value())) & "', '" & GobalFn1.fnt_TailorSingleQuote(CStr(.Fields("BENE_ADDR3").Value())) & "', '" & GobalFn1.fnt_TailorSingleQuote(CStr(.Fields("BENE_ADDR4").Value())) & "', '" & FieldText(.Fields("BENE_ADDR_FLAG").Value) & "', '" & GobalFn1.fnt_TailorSingleQuote(CStr(.Fields("EMAIL").Value())) & "', '" & GobalFn1.fnt_TailorSingleQuote(CStr(.Fields("FAX_NO").Value())) & "','" & FieldText(.Fields("sub_fmt_id").Value) & "','" & FieldText(.Fields("DISB_MTH").Value) & "', '" & _
-                                             GobalFn1.fnt_TailorSingleQuote(CStr(.Fields("PICK_UP_LOC").Value())) & "', '" & FieldText(.Fields("RD_CNT").Value) & "', '" & FieldText(.Fields("field1").Value) & "', '" & FieldText(.Fields("field2").Value) & "') ")
+                                             FieldText(.Fields("txn_amt").Value) & "', '" & FieldText(.Fields("CUST_REF").Value) & "', '" & FieldText(.Fields("BENE_NAME1").Value) & "', '" & FieldText(.Fields("BENE_NAME2").Value) & "', '" & _
+                                             FieldText(.Fields("BENE_ADDR1").Value) & "', '" & FieldText(.Fields("BENE_ADDR2").Value) & "', '" & FieldText(.Fields("BENE_ADDR3").Value) & "', '" & FieldText(.Fields("BENE_ADDR4").Value) & "', '" & FieldText(.Fields("BENE_ADDR_FLAG").Value) & "', '" & FieldText(.Fields("EMAIL").Value) & "', '" & FieldText(.Fields("FAX_NO").Value) & "','" & FieldText(.Fields("sub_fmt_id").Value) & "','" & FieldText(.Fields("DISB_MTH").Value) & "', '" & _
+                                             FieldText(.Fields("PICK_UP_LOC").Value) & "', '" & FieldText(.Fields("RD_CNT").Value) & "', '" & FieldText(.Fields("field1").Value) & "', '" & FieldText(.Fields("field2").Value) & "') ")
                                         End With
 
                                         tblDetailMCQ.Recordset.MoveNext()
@@ -149,7 +149,7 @@ Friend Class frmDuplicate
                                         With tblRemDetailMCQ.Recordset
                                             DBRev.Execute("INSERT INTO MCQ_txnDTRD (batch_id, pay_seq_no, rec_seq_no, line_type_ind, format_type, details ) " & _
                                              "Values ('" & GobalFn1.fnt_TailorSingleQuote(txtNewBatchID.Text) & "', '" & FieldText(.Fields("pay_seq_no").Value) & "', '" & FieldText(.Fields("REC_SEQ_NO").Value) & "', '" & FieldText(.Fields("line_type_ind").Value) & "', '" & _
-                                             FieldText(.Fields("format_type").Value) & "', '" & GobalFn1.fnt_TailorSingleQuote(CStr(.Fields("details").Value())) & "') ")
+                                             FieldText(.Fields("format_type").Value) & "', '" & FieldText(.Fields("details").Value) & "') ")
                                         End With
 
                                         tblRemDetailMCQ.Recordset.MoveNext()
@@ -175,6 +175,7 @@ Friend Class frmDuplicate
 
             End If
         Catch ex As Exception
+            If Not DBRev Is Nothing Then DBRev.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error")
             Logger.GetInstance().WriteLog("Exception message:" + ex.Message + ",StackTrace:" + ex.StackTrace, LogType.Error, "", "", "", EntryStatus.PROCESS, "")
         End Try
@@ -241,11 +242,11 @@ Friend Class frmDuplicate
 	
 	Private Sub DoDisplayBatch(ByRef aryIndex As Short)
 		
-		lblBatchName.Text = asmBatch(aryIndex, 1)
-		lblAcctName.Text = asmBatch(aryIndex, 2)
-		lblAcctNumber.Text = asmBatch(aryIndex, 3)
-		txtOCustName1.Text = asmBatch(aryIndex, 4)
-		txtOCustName2.Text = asmBatch(aryIndex, 5)
+		lblBatchName.Text = asmBatch(aryIndex, 1) & ""
+		lblAcctName.Text = asmBatch(aryIndex, 2) & ""
+		lblAcctNumber.Text = asmBatch(aryIndex, 3) & ""
+		txtOCustName1.Text = asmBatch(aryIndex, 4) & ""
+		txtOCustName2.Text = asmBatch(aryIndex, 5) & ""
 
         ' The new name starts as the source batch name, so a user who changes only the ID still
         ' gets a name.

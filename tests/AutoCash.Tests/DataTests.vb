@@ -47,9 +47,11 @@ Public Class DataTests
     Public Sub DuplicateBatch_ListShowsTheJoinedAccountAndCopiesAChequeBatch()
         TestDb.AddPaymentBatch("A0001", "22", {"PAYEE", "016-001-333333", "10.00", "R"})
         TestDb.AddChequeBatch("C0001")
+        ' Empty optional fields are Null here.
+        TestDb.Exec("UPDATE BatchHeader SET cust_name1 = NULL, cust_name2 = NULL")
         TestDb.Exec("INSERT INTO MCQ_txnDTPR (batch_id, pay_seq_no, value_date, txn_ccy, txn_amt, cust_ref, bene_name1, bene_name2, bene_addr1, bene_addr2, bene_addr3, bene_addr4, bene_addr_flag, email, fax_no, disb_mth, pick_up_loc, rd_cnt) " &
-                    "VALUES ('C0001', 1, '2027-01-04 00:00:00', 'HKD', 55.5, 'REF', 'PAYEE', '', 'ADDR', '', '', '', 'L', '', '', 'HLD', '', 1)")
-        TestDb.Exec("INSERT INTO MCQ_txnDTRD (batch_id, pay_seq_no, rec_seq_no, line_type_ind, format_type, details) VALUES ('C0001', 1, 1, '', '', 'INVOICE 1')")
+                    "VALUES ('C0001', 1, '2027-01-04 00:00:00', 'HKD', 55.5, 'REF', 'PAYEE', NULL, 'ADDR', NULL, NULL, NULL, 'L', NULL, NULL, 'HLD', NULL, 2)")
+        TestDb.Exec("INSERT INTO MCQ_txnDTRD (batch_id, pay_seq_no, rec_seq_no, line_type_ind, format_type, details) VALUES ('C0001', 1, 1, '', '', 'INVOICE 1'), ('C0001', 1, 2, '', '', NULL)")
         Using driver As New UiDriver()
             Dim f As New frmDuplicate()
             f.Show()
@@ -61,5 +63,7 @@ Public Class DataTests
         End Using
         Assert.Equal("ACME LTD", TestDb.Scalar("SELECT acct_name FROM BatchHeader WHERE batch_id = 'C0002'"))
         Assert.Equal("INVOICE 1", TestDb.Scalar("SELECT details FROM MCQ_txnDTRD WHERE batch_id = 'C0002'"))
+        Assert.Equal("2", TestDb.Scalar("SELECT count(*) FROM MCQ_txnDTRD WHERE batch_id = 'C0002'"))
+        Assert.Equal("PAYEE", TestDb.Scalar("SELECT bene_name1 FROM MCQ_txnDTPR WHERE batch_id = 'C0002'"))
     End Sub
 End Class

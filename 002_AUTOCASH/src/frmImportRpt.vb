@@ -167,8 +167,9 @@ Friend Class frmImportRpt
             'Append the reject reason to the output string
             sRejectReason = Trim(tblImportRptDetail.Recordset.Fields("RejectReason").Value)
             ' A reason longer than 70 characters is split once at the last space within its first
-            ' 70. For example, if that space is at position 65, the first line takes 65 characters
-            ' and the second line starts from position 65. With no space, iLastSpace stays 1.
+            ' 70. For example, if that space is at position 65, the first line takes the 64
+            ' characters before it and the second line starts from position 65. With no space,
+            ' the first line takes 70 characters.
             If Len(sRejectReason) > 70 Then
                 sRejectReason = Mid(sRejectReason, 1, 70)
                 iRemain = 1
@@ -180,7 +181,8 @@ Friend Class frmImportRpt
                     iRemain = InStr(iLastSpace + 1, sRejectReason, " ")
                     If iRemain <= 0 Then Exit Do
                 Loop
-                sFullLine = sFullLine & Cnv_To_String(tblImportRptDetail.Recordset.Fields("RejectReason").Value, iLastSpace)
+                If iLastSpace = 1 Then iLastSpace = 71
+                sFullLine = sFullLine & Cnv_To_String(tblImportRptDetail.Recordset.Fields("RejectReason").Value, iLastSpace - 1)
 
                 PrintLine(1, sFullLine)
                 nmLineCnt = nmLineCnt + 1
@@ -254,7 +256,7 @@ Friend Class frmImportRpt
         w = New Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.Printer
 
         ' On any error the message is shown, the form closes, and the exit path still closes file
-        ' 1 and deletes the temp file.
+        ' 1 and deletes the temp file, once the file system object exists.
         On Error GoTo PrintReport_Error
 
         If bGenReportFile Then
@@ -288,7 +290,7 @@ Friend Class frmImportRpt
 
 PrintReport_Exit:
         FileClose(1)
-        If Dir("$$$$$$$2.txt") <> "" Then
+        If Dir("$$$$$$$2.txt") <> "" And Not ofs Is Nothing Then
             ofs.DeleteFile("$$$$$$$2.TXT", True)
         End If
         Exit Sub

@@ -45,8 +45,8 @@ Friend Class frmPreview
     End Sub
 	
     Private Sub frmPreview_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Resize
-        Dim nH As Short
-        Dim nW As Short
+        Dim nH As Integer
+        Dim nW As Integer
 
         ' Each offset is applied only when the result is positive, so shrinking the window below
         ' an offset leaves that control where it was.

@@ -87,6 +87,8 @@ Friend Class frmPrintReport
                 Me.PrintReport(False, , , , False, 0)
             End If
         Catch ex As Exception
+            FileClose(1)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error")
             Logger.GetInstance.WriteLog("Report OK clicked error:" + ex.ToString, LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
         End Try
 
@@ -166,10 +168,11 @@ Friend Class frmPrintReport
 
         Dim inti As Short = 0
 
+        Dim nRecLines As Integer
         While tblAPDetail.Recordset.EOF = False
-            ' nmLineCnt goes up by one per record, even when formatLine wraps a long name onto
-            ' extra lines.
-            If nmLineCnt + 1 > LINE_PER_PAGE Then
+            ' A record takes one line for each 13 characters of its name, as formatLine wraps it.
+            nRecLines = (Len(Trim(tblAPDetail.Recordset.Fields("SPACNAME").Value)) - 1) \ 13 + 1
+            If nmLineCnt + nRecLines > LINE_PER_PAGE Then
                 nmPageCnt = nmPageCnt + 1
 
                 GenReportHeader(False, True, vFileName, bPrintDelAmtRec)
@@ -177,7 +180,7 @@ Friend Class frmPrintReport
 
             formatLine(Trim(tblAPDetail.Recordset.Fields("SPACNAME").Value), 13, tblAPDetail.Recordset.Fields("SPTMPACNO").Value, tblAPDetail.Recordset.Fields("SPAMOUNT").Value, tblAPDetail.Recordset.Fields("SPPAYREF").Value)
 
-            nmLineCnt = nmLineCnt + 1
+            nmLineCnt = nmLineCnt + nRecLines
             tblAPDetail.Recordset.MoveNext()
 
             inti = inti + 1
@@ -260,7 +263,7 @@ Friend Class frmPrintReport
 
         If bPrtInfo = True Then
             ' Page-one header counts 13 lines and continuation headers 6, plus 2 for the column
-            ' heading. At 65 lines a page, that leaves 65-15=50 detail records on page one and
+            ' heading. At 65 lines a page, that leaves 65-15=50 detail lines on page one and
             ' 65-8=57 on later pages.
             nmLineCnt = 13
         Else
@@ -286,8 +289,8 @@ Friend Class frmPrintReport
 
         Dim Printer1 As New Printer
 
-        ' Any error from here jumps to vberror, which reports it and closes the form. The
-        ' temporary file is not deleted on that path.
+        ' Any error from here jumps to vberror, which closes file 1, reports the error and closes
+        ' the form. The temporary file is not deleted on that path.
         On Error GoTo vberror
 
         '''
@@ -344,6 +347,7 @@ Friend Class frmPrintReport
 
 vberror:
         'Failure from printer - may be install printer driver only.
+        FileClose(1)
         MsgBox(Err.Description & " (" & Err.Number & ")", MsgBoxStyle.Critical, "System Error")
         Logger.GetInstance.WriteLog("frmPrintReport PrintReport() error:" & Err.Description & " (" & Err.Number & ")", LogType.Error, "", "", "", EntryStatus.PROCESS, "")
         Me.Close()

@@ -324,7 +324,7 @@ Friend Class frmPrintRptMCQ
         Exit Sub
 
 PrintErr: ' Error handler
-
+        FileClose(1)
         MsgBox(Err.Description & " (" & Err.Number & ")", MsgBoxStyle.Critical, "System Error")
         Logger.GetInstance.WriteLog("frmPrintRptMCQ PrintReport :" & Err.Description, LogType.Error, "", "", "", EntryStatus.PROCESS, "")
         Me.Close()

@@ -40,11 +40,40 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub AC01_NamesThatWrapTakeTheirLinesFromThePage()
+        ' Each 24-character name prints on two lines, so 25 entries fill the 50 lines of page one.
+        TestDb.AddPaymentBatch("B0001", "20", Enumerable.Range(1, 30).Select(Function(i) {"TWO LINE PAYEE NUMBER " & i.ToString("00"), "016-001-" & (1000000 + i), "1.00", "R"}).ToArray())
+        RunReport("frmPrintReport", "dgvReport", False, Sub() Forms.MDIfrmAPMain.mnuRptAP01_Click(Nothing, EventArgs.Empty))
+        Dim firstPage = Printed().TakeWhile(Function(l) l <> ControlChars.FormFeed).ToArray()
+        Assert.Contains(firstPage, Function(l) l.Contains("016-001-1000025"))
+        Assert.DoesNotContain(firstPage, Function(l) l.Contains("016-001-1000026"))
+    End Sub
+
+    <Fact>
+    Public Sub AC01_AReportThatFailsSaysSoAndTheNextOnePrints()
+        TestDb.AddPaymentBatch("B0001", "20", {"PAYEE", "016-001-1111111", "1.00", "R1"})
+        TestDb.Exec("UPDATE APHEADER SET fpPostDate = NULL")
+        Driver.Handlers("frmPrintReport") = Sub(f)
+                                                 UiDriver.Find(Of DataGridView)(f, "dgvReport").Rows(0).Selected = True
+                                                 UiDriver.Find(Of CheckBox)(f, "chkPreview").Checked = False
+                                                 UiDriver.Find(Of Button)(f, "cmdOK").PerformClick()
+                                                 If f.Visible Then f.Close()
+                                             End Sub
+        Forms.MDIfrmAPMain.mnuRptAP01_Click(Nothing, EventArgs.Empty)
+        Assert.Single(Driver.Messages)
+        TestDb.Exec("UPDATE APHEADER SET fpPostDate = '01012027'")
+        Forms.MDIfrmAPMain.mnuRptAP01_Click(Nothing, EventArgs.Empty)
+        Assert.Contains(Printed(), Function(l) l.Contains("016-001-1111111"))
+    End Sub
+
+    <Fact>
     Public Sub AC01_PreviewShowsTheReportAndItsPrintButtonPrints()
         TestDb.AddPaymentBatch("B0001", "20", {"PREVIEW PAYEE", "016-001-1111111", "12.34", "R1"})
         RunReport("frmPrintReport", "dgvReport", True, Sub() Forms.MDIfrmAPMain.mnuRptAP01_Click(Nothing, EventArgs.Empty))
         Dim preview = Forms.frmPreview
         Assert.Contains("PREVIEW PAYEE", preview.RichTextBox1.Text)
+        preview.Width = 2400
+        Assert.True(preview.RichTextBox1.Width > 2000)
         preview.cmdOK.PerformClick()
         Assert.Contains(Printed(), Function(l) l.Contains("PREVIEW PAYEE"))
     End Sub

@@ -648,8 +648,9 @@ Friend Class MDIfrmAPMain
         End If
 
         ' The separator after the file buttons shows only when at least one of them is visible. It
-        ' must be computed after items 5 and 6 are final.
-        ctlToolbar.Items.Item(7).Visible = ctlToolbar.Items.Item(5).Visible Or ctlToolbar.Items.Item(6).Visible
+        ' must be computed after items 5 and 6 are final. Available is read, as Visible reads False
+        ' while the form is not shown yet.
+        ctlToolbar.Items.Item(7).Visible = ctlToolbar.Items.Item(5).Available Or ctlToolbar.Items.Item(6).Available
 
         'User control
         mnuUserProfile.Visible = ugSystem.bUserFunc

@@ -199,8 +199,11 @@ Module ModAPmain
         Dim i As Object
         Dim Outs As String
         Outs = InString
+        ' The search goes on after the text just put in, so t_char may hold f_char.
+        i = 1 - Len(t_char)
         Do
-            i = InStr(1, Outs, f_char)
+            If f_char = "" Then Exit Do
+            i = InStr(i + Len(t_char), Outs, f_char)
             If i = 0 Then Exit Do
             Outs = Mid(Outs, 1, i - 1) & t_char & Mid(Outs, i + Len(f_char))
         Loop
@@ -220,20 +223,21 @@ Module ModAPmain
         End If
     End Sub
     Public Function EnableDisable(ByVal txtIDLevel As String)
-        Dim frmChangePassword As Object
+        ' The main form; its toolbar items count from 0 where the VB6 buttons counted from 1.
+        Dim frmChangePassword As Object = MDIfrmAPMain
         With frmChangePassword
             If txtIDLevel = "S" Then
                 .mnuNew.Enabled = False
                 .mnuDelete.Enabled = False
-                .Toolbar1.Buttons.Item(3).Enabled = False
-                .Toolbar1.Buttons.Item(4).ToolTipText = "View Existing Batch"
-                .Toolbar1.Buttons.Item(5).Enabled = False
-                .mnuUserProfile = False
+                .ctlToolbar.Items.Item(2).Enabled = False
+                .ctlToolbar.Items.Item(3).ToolTipText = "View Existing Batch"
+                .ctlToolbar.Items.Item(4).Enabled = False
+                .mnuUserProfile.Enabled = False
             End If
             If txtIDLevel = "O" Then
-                .Toolbar1.Buttons.Item(10).Enabled = False
-                .mnuDefaultSetting = False
-                .mnuUserProfile = False
+                .ctlToolbar.Items.Item(9).Enabled = False
+                .mnuDefaultSetting.Enabled = False
+                .mnuUserProfile.Enabled = False
             End If
         End With
     End Function

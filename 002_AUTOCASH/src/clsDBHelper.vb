@@ -100,7 +100,7 @@ Public Class clsDBHelper
             Case ADODB.DataTypeEnum.adBoolean
                 resultType = Type.GetType("System.Boolean")
             Case ADODB.DataTypeEnum.adChar
-                resultType = Type.GetType("System.Char")
+                resultType = Type.GetType("System.String")
             Case ADODB.DataTypeEnum.adCurrency, ADODB.DataTypeEnum.adDecimal
                 resultType = Type.GetType("System.Decimal")
             Case ADODB.DataTypeEnum.adDate, ADODB.DataTypeEnum.adDBDate, ADODB.DataTypeEnum.adDBTimeStamp
@@ -282,7 +282,7 @@ Public Class clsDBHelper
         Catch ex As Exception
             Logger.GetInstance().WriteLog("Exception message:" & ex.Message & ",StackTrace:" & ex.StackTrace, LogType.Error, "", "", "", EntryStatus.PROCESS, "")
         Finally
-            adoCnn.Close()
+            If adoCnn.State = ADODB.ObjectStateEnum.adStateOpen Then adoCnn.Close()
             adoCnn = Nothing
         End Try
         Return count

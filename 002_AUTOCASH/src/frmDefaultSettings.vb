@@ -77,7 +77,7 @@ Friend Class frmDefaultSettings
             Return
         End If
 
-        If Trim(txtDefRef.Text) = "" And Mid(cboDefPayCode.Text, 1, 3) = "008" Then
+        If Trim(txtDefRef.Text) = "" And cboDefPayCode.Text = "Direct Debit" Then
             SetErrField(txtDefRef, "Field must not be blank.", "Field Required")
             Return
         End If
@@ -154,6 +154,7 @@ Friend Class frmDefaultSettings
             cboDefPayCode.Items.RemoveAt(1)
             cboDefPayCode.Items.RemoveAt(0)
         End If
+        If cboDefPayCode.SelectedIndex < 0 Then cboDefPayCode.SelectedIndex = 0
 
     End Sub
 	

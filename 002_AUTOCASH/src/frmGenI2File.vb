@@ -55,12 +55,12 @@ Friend Class frmGenI2File
         tblAPHeader.RecordSource = "select * from APHEADER order by fpfilename"
 
         tblAPHeader.Refresh()
-        tblAPHeader.Recordset.MoveLast()
+        If Not tblAPHeader.Recordset.EOF Then tblAPHeader.Recordset.MoveLast()
         ' Rows are filled from index 1, so row 0 is never used. A combo index plus one gives the
         ' matching row.
         ReDim asmBatch(tblAPHeader.Recordset.RecordCount, 4) 'Dim array to be with the number of record in database
         nmItem = 1
-        tblAPHeader.Recordset.MoveFirst()
+        If Not tblAPHeader.Recordset.EOF Then tblAPHeader.Recordset.MoveFirst()
         Do While Not tblAPHeader.Recordset.EOF
             cboBatchID.Items.Add(tblAPHeader.Recordset.Fields("fpfilename").Value) 'Assign array of record in database into array
             asmBatch(nmItem, 1) = Mid(tblAPHeader.Recordset.Fields("fpPayCode").Value, 1, 2)
@@ -80,10 +80,13 @@ Friend Class frmGenI2File
             txtPathname.Text = My.Application.Info.DirectoryPath & "\DATA"
         End If
 
-        cboBatchID.Text = VB6.GetItemString(cboBatchID, 0)
-        lblRef.Text = asmBatch(1, 2)
-        lblACNo.Text = asmBatch(1, 3)
-        lblTxType.Text = asmBatch(1, 4)
+        ' With no batch the list stays empty, and OK says so.
+        If cboBatchID.Items.Count > 0 Then
+            cboBatchID.Text = VB6.GetItemString(cboBatchID, 0)
+            lblRef.Text = asmBatch(1, 2)
+            lblACNo.Text = asmBatch(1, 3)
+            lblTxType.Text = asmBatch(1, 4)
+        End If
 
         txtFileName.Text = $"I2PAY_{Now.ToString("yyyyMMdd")}.TXT"
 
@@ -320,6 +323,7 @@ PROC_ERR:
             Return True
         Catch ex As Exception
             GenI2File = False
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error")
             Logger.GetInstance.WriteLog($"Exception message:{ex.Message},StackTrace:{ex.StackTrace}", LogType.Error, "", "", "", EntryStatus.PROCESS, "")
         Finally
             ' This also runs after the FileClose above on success. File number 1 is fixed for this

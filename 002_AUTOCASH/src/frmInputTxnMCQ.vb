@@ -92,6 +92,9 @@ Friend Class frmInputTxnMCQ
 
             txtRef.Text = ""
             txtPickLoc.Text = ""
+            txtEmail.Text = ""
+            txtFaxNo.Text = ""
+            obCountry1.Checked = True
             txtPayeeName1.Focus()
             cboDeliMethod.SelectedIndex = 0
 

@@ -250,7 +250,8 @@ Friend Class frmNewBatch
         End If
 
         ' Items are removed after the default selection is made. They are removed from the highest
-        ' index down so that the lower indexes stay valid.
+        ' index down so that the lower indexes stay valid. A default that was removed gives way to
+        ' the first item left.
         If Not ugSystem.bMCQFunc Then
             cboPayCode.Items.RemoveAt(3)
         ElseIf Not ugSystem.bPayFunc And Not ugSystem.bCGUFunc Then
@@ -258,6 +259,7 @@ Friend Class frmNewBatch
             cboPayCode.Items.RemoveAt(1)
             cboPayCode.Items.RemoveAt(0)
         End If
+        If cboPayCode.SelectedIndex < 0 Then cboPayCode.SelectedIndex = 0
 
         oCustNameText1.Text = (tblSystemPara.Recordset("defCustName1").Value)
         oCustNameText2.Text = (tblSystemPara.Recordset("defCustName2").Value)

@@ -190,7 +190,7 @@ Friend Class frmUserProfile
                 tblUserProfile.Recordset.MoveNext()
                 Call Reflesh_DGV(sUserID)
             ElseIf nAction = 2 Then 'Update
-                tblUserProfile.Recordset.Find("UserID='" & sUserID & "'")
+                tblUserProfile.Recordset.Find("UserID='" & fnt_TailorSingleQuote(sUserID) & "'")
                 tblUserProfile.Recordset.Fields("UserName").Value = sUserName
                 tblUserProfile.Recordset.Fields("Grading").Value = sRole
                 ' The password is overwritten only when a new one was supplied.
@@ -201,7 +201,7 @@ Friend Class frmUserProfile
                 tblUserProfile.Recordset.Update()
                 Call Reflesh_DGV(sUserID)
             ElseIf nAction = 3 Then 'Delete
-                tblUserProfile.Recordset.Find("UserID='" & sUserID & "'")
+                tblUserProfile.Recordset.Find("UserID='" & fnt_TailorSingleQuote(sUserID) & "'")
                 tblUserProfile.Recordset.Delete()
                 tblUserProfile.Recordset.MoveNext()
                 ' MoveNext after a delete can run past the last row, so this steps back onto a
@@ -216,7 +216,9 @@ Friend Class frmUserProfile
             End If
 
         Catch ex As Exception
-            ' Errors are only logged. The user sees no message and the grid is not refreshed.
+            ' The user is told, and the grid shows what the table now holds.
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error")
+            Call Reflesh_DGV()
             Logger.GetInstance().WriteLog(ex.ToString, LogType.Error, "", "", "", EntryStatus.PROCESS, "")
         End Try
 

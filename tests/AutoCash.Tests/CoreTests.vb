@@ -39,6 +39,13 @@ Public Class CoreTests
     End Sub
 
     <Fact>
+    Public Sub Replace_String_EndsWhenTheNewTextHoldsTheOldOrTheOldIsEmpty()
+        Assert.Equal("123 456 7", ModAPmain.Replace_String("123_456_7", "_", " "))
+        Assert.Equal("A__B__", ModAPmain.Replace_String("A_B_", "_", "__"))
+        Assert.Equal("AB", ModAPmain.Replace_String("AB", "", "X"))
+    End Sub
+
+    <Fact>
     Public Sub StatusBar_ShowsDayMonthYearAndMinutes()
         TestDb.Fresh(registered:=True)
         Using driver As New UiDriver()

@@ -122,6 +122,11 @@ Public Class FileGenTests
         i2.mskPostDate.Text = PostDate()
         i2.txtPathname.Text = TempDir
         i2.txtOrgID.Text = "ORG1"
+        ' A file that cannot be written is reported.
+        Directory.CreateDirectory(Path.Combine(TempDir, "I2.DIR"))
+        i2.txtFileName.Text = "I2.DIR"
+        i2.cmdOK.PerformClick()
+        Assert.Single(Driver.Messages)
         i2.txtFileName.Text = "I2.TXT"
         i2.cmdOK.PerformClick()
         Dim lines = File.ReadAllLines(Path.Combine(TempDir, "I2.TXT"))

@@ -33,6 +33,19 @@ Public Class PaymentTests
     End Sub
 
     <Fact>
+    Public Sub NewBatch_ADefaultTypeThatIsNotLicensedGivesWayToTheFirstOneLeft()
+        TestDb.Exec("UPDATE SystemParameter SET DefFilename = 'B0009', DefPayCode = '81-Manager Cheque Issuance'")
+        GobalVar.ugSystem.bMCQFunc = False
+        Try
+            Driver.Handlers("frmNewBatch") = Sub(f) UiDriver.Find(Of Button)(f, "cmdOK").PerformClick()
+            Forms.MDIfrmAPMain.mnuNew_Click(Nothing, EventArgs.Empty)
+        Finally
+            GobalVar.ugSystem.bMCQFunc = True
+        End Try
+        Assert.Equal({"08", "Direct Debit"}, TestDb.Rows("SELECT fpPayCode, fpTxTypeDesc FROM APHEADER WHERE fpFileName = 'B0009'").Single())
+    End Sub
+
+    <Fact>
     Public Sub Entries_AddEditDuplicateDeleteAndDeleteAmount_KeepGridAndTotals()
         TestDb.AddPaymentBatch("B0001", "20", {"FIRST PAYEE", "016-001-111111", "100.00", "R1"})
         Dim f = OpenBatch("B0001")

@@ -108,6 +108,13 @@ Public Class SystemTests
         Assert.True(main.mnuDefaultSetting.Available)
         main.MenuEnable("BATCH", True)
         main.EnableFunction()
+
+        ModAPmain.EnableDisable("S")
+        ModAPmain.EnableDisable("O")
+        Assert.False(main.mnuNew.Enabled Or main.mnuDelete.Enabled Or main.mnuUserProfile.Enabled Or main.mnuDefaultSetting.Enabled)
+        For Each item In New ToolStripItem() {main.mnuNew, main.mnuDelete, main.mnuUserProfile, main.mnuDefaultSetting}.Concat(main.ctlToolbar.Items.Cast(Of ToolStripItem)())
+            item.Enabled = True
+        Next
     End Sub
 
     <Fact>
@@ -160,6 +167,19 @@ Public Class SystemTests
         Assert.Equal("CLERK RENAMED", TestDb.Scalar("SELECT UserName FROM UserProfile WHERE UserID = 'CLERK'"))
         Assert.Equal(ModAP1.fnt01_Hash("CLERK", "PASS1"), TestDb.Scalar("SELECT Password FROM UserProfile WHERE UserID = 'CLERK'"))
 
+        ' An ID with an apostrophe is found for editing; a user removed meanwhile gives a message.
+        input("O'NEIL", "O NEIL", "PASS1")
+        profile.cmdAdd.PerformClick()
+        profile.dgvProfile.ClearSelection()
+        profile.dgvProfile.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "O'NEIL").Selected = True
+        input("O'NEIL", "O NEIL RENAMED", "")
+        profile.cmdEdit.PerformClick()
+        Assert.Equal("O NEIL RENAMED", TestDb.Scalar("SELECT UserName FROM UserProfile WHERE UserID = ?", "O'NEIL"))
+        TestDb.Exec("DELETE FROM UserProfile WHERE UserID = ?", "O'NEIL")
+        Dim before = Driver.Messages.Count
+        profile.cmdEdit.PerformClick()
+        Assert.Equal(before + 1, Driver.Messages.Count)
+
         profile.dgvProfile.ClearSelection()
         profile.dgvProfile.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "ADMIN").Selected = True
         profile.cmdDelete.PerformClick()
@@ -183,6 +203,12 @@ Public Class SystemTests
         Dim again As New frmDefaultSettings()
         again.Show()
         Assert.Equal("NEW DEFAULT", again.txtDefRef.Text)
+        ' A direct debit needs its reference.
+        again.cboDefPayCode.SelectedIndex = 0
+        again.txtDefRef.Text = ""
+        again.cmdOK.PerformClick()
+        Assert.Contains("Field must not be blank.", Driver.Messages.Single())
+        Assert.Equal("NEW DEFAULT", TestDb.Scalar("SELECT DefRef FROM SystemParameter"))
     End Sub
 
     <Fact>

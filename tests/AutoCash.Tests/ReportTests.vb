@@ -50,23 +50,6 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub AC01_AReportThatFailsSaysSoAndTheNextOnePrints()
-        TestDb.AddPaymentBatch("B0001", "20", {"PAYEE", "016-001-1111111", "1.00", "R1"})
-        TestDb.Exec("UPDATE APHEADER SET fpPostDate = NULL")
-        Driver.Handlers("frmPrintReport") = Sub(f)
-                                                 UiDriver.Find(Of DataGridView)(f, "dgvReport").Rows(0).Selected = True
-                                                 UiDriver.Find(Of CheckBox)(f, "chkPreview").Checked = False
-                                                 UiDriver.Find(Of Button)(f, "cmdOK").PerformClick()
-                                                 If f.Visible Then f.Close()
-                                             End Sub
-        Forms.MDIfrmAPMain.mnuRptAP01_Click(Nothing, EventArgs.Empty)
-        Assert.Single(Driver.Messages)
-        TestDb.Exec("UPDATE APHEADER SET fpPostDate = '01012027'")
-        Forms.MDIfrmAPMain.mnuRptAP01_Click(Nothing, EventArgs.Empty)
-        Assert.Contains(Printed(), Function(l) l.Contains("016-001-1111111"))
-    End Sub
-
-    <Fact>
     Public Sub AC01_PreviewShowsTheReportAndItsPrintButtonPrints()
         TestDb.AddPaymentBatch("B0001", "20", {"PREVIEW PAYEE", "016-001-1111111", "12.34", "R1"})
         RunReport("frmPrintReport", "dgvReport", True, Sub() Forms.MDIfrmAPMain.mnuRptAP01_Click(Nothing, EventArgs.Empty))

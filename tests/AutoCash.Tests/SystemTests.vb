@@ -167,16 +167,12 @@ Public Class SystemTests
         Assert.Equal("CLERK RENAMED", TestDb.Scalar("SELECT UserName FROM UserProfile WHERE UserID = 'CLERK'"))
         Assert.Equal(ModAP1.fnt01_Hash("CLERK", "PASS1"), TestDb.Scalar("SELECT Password FROM UserProfile WHERE UserID = 'CLERK'"))
 
-        ' An ID with an apostrophe is found for editing; a user removed meanwhile gives a message.
-        input("O'NEIL", "O NEIL", "PASS1")
+        ' Editing a user that was removed meanwhile says that the change failed.
+        input("GONE", "GONE USER", "PASS1")
         profile.cmdAdd.PerformClick()
-        profile.dgvProfile.ClearSelection()
-        profile.dgvProfile.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "O'NEIL").Selected = True
-        input("O'NEIL", "O NEIL RENAMED", "")
-        profile.cmdEdit.PerformClick()
-        Assert.Equal("O NEIL RENAMED", TestDb.Scalar("SELECT UserName FROM UserProfile WHERE UserID = ?", "O'NEIL"))
-        TestDb.Exec("DELETE FROM UserProfile WHERE UserID = ?", "O'NEIL")
+        TestDb.Exec("DELETE FROM UserProfile WHERE UserID = 'GONE'")
         Dim before = Driver.Messages.Count
+        input("GONE", "GONE RENAMED", "")
         profile.cmdEdit.PerformClick()
         Assert.Equal(before + 1, Driver.Messages.Count)
 

@@ -470,7 +470,7 @@ Public Class Logger
     <System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)>
     Private Function GetReplaceChar(ByVal Value As String) As String
         ' Only an underscore in the file name counts, not one in the folder path.
-        If Value.LastIndexOf("_") <= Value.LastIndexOf("") Then
+        If Value.LastIndexOf("_") <= Value.LastIndexOf("\") Then
             Return String.Empty
         Else
             Return Value.Substring(Value.LastIndexOf("_"))

@@ -79,12 +79,14 @@ Public Class CoreTests
         Dim dir = Path.Combine(Path.GetTempPath(), "log_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
         Try
-            Using full = File.Create(Path.Combine(dir, Today.ToString("yyyyMMdd") & ".log"))
-                full.SetLength(10240001)
-            End Using
+            For Each name In {".log", "_1.log"}
+                Using full = File.Create(Path.Combine(dir, Today.ToString("yyyyMMdd") & name))
+                    full.SetLength(10240001)
+                End Using
+            Next
             logger.LogPath = dir
             Assert.True(logger.WriteLog("rolled over entry"))
-            Assert.Contains("rolled over entry", File.ReadAllText(Path.Combine(dir, Today.ToString("yyyyMMdd") & "_1.log")))
+            Assert.Contains("rolled over entry", File.ReadAllText(Path.Combine(dir, Today.ToString("yyyyMMdd") & "_2.log")))
 
             logger.LogPath = Path.Combine(dir, "blocked")
             Directory.CreateDirectory(Path.Combine(dir, "blocked", Today.ToString("yyyyMMdd") & ".log"))

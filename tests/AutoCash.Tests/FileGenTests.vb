@@ -116,6 +116,15 @@ Public Class FileGenTests
 
     <Fact>
     Public Sub I2File_HasTheHeaderAndOneLinePerEntry()
+        ' With no batch the screen opens and OK says so.
+        Dim none As New frmGenI2File()
+        none.Display()
+        none.mskPostDate.Text = PostDate()
+        none.txtOrgID.Text = "ORG1"
+        none.cmdOK.PerformClick()
+        Assert.Contains("No record found", Driver.Messages.Single())
+        none.Close()
+        Driver.Messages.Clear()
         TestDb.AddPaymentBatch("B0001", "20", {"PAYEE ONE", "016-001-1111111", "1234.50", "REF1"}, {"PAYEE TWO", "016-001-2222222", "DELETE", "REF2"})
         Dim i2 As New frmGenI2File()
         i2.Display()

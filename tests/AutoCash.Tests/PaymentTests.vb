@@ -35,12 +35,13 @@ Public Class PaymentTests
     <Fact>
     Public Sub NewBatch_ADefaultTypeThatIsNotLicensedGivesWayToTheFirstOneLeft()
         TestDb.Exec("UPDATE SystemParameter SET DefFilename = 'B0009', DefPayCode = '81-Manager Cheque Issuance'")
+        Dim licensed = GobalVar.ugSystem.bMCQFunc
         GobalVar.ugSystem.bMCQFunc = False
         Try
             Driver.Handlers("frmNewBatch") = Sub(f) UiDriver.Find(Of Button)(f, "cmdOK").PerformClick()
             Forms.MDIfrmAPMain.mnuNew_Click(Nothing, EventArgs.Empty)
         Finally
-            GobalVar.ugSystem.bMCQFunc = True
+            GobalVar.ugSystem.bMCQFunc = licensed
         End Try
         Assert.Equal({"08", "Direct Debit"}, TestDb.Rows("SELECT fpPayCode, fpTxTypeDesc FROM APHEADER WHERE fpFileName = 'B0009'").Single())
     End Sub

@@ -118,7 +118,7 @@ Friend Class frmGenFile
         Dim objclsDes As New AUTO3DES.clsDes
         Dim sReturnCode As Short = objclsDes.encrypt(sPlainFile, sFile, "YOUR_DES_KEY")
         Kill(sPlainFile)
-        If sReturnCode <> 0 Then MsgBox(IIf(sReturnCode = 201, "destination file path not found.", "system error."))
+        If sReturnCode <> 0 Then MsgBox(fnt_DesResultMessage(sReturnCode))
         Return sReturnCode = 0
     End Function
 

@@ -18,7 +18,7 @@ namespace AUTO3DES
         {
         }
     }
-    #region Class : StatusLogger
+    #region Class : BaseLogger
     /// <summary>
     /// 紀錄Function的Enter & Exit狀態 ( 異常時可一併紀錄 )
     /// </summary>
@@ -222,16 +222,15 @@ namespace AUTO3DES
         [MethodImpl(MethodImplOptions.Synchronized)]
         private string GetLogFileName()
         {
-            string LogPath = _LogPath;
-            if (!Directory.Exists(LogPath))
+            if (!Directory.Exists(_LogPath))
             {
-                Directory.CreateDirectory(LogPath);
+                Directory.CreateDirectory(_LogPath);
             }
 
             // 當Now為昨天天(a.Substring(0, 8):CreateTime.ToString("yyyyMMdd"))，重新建立_LogFileName log檔名為今天(ToString("yyyyMMdd")。
             if (string.IsNullOrEmpty(_LogFileName) || _LogFileName.Substring(0, 8) != System.DateTime.Now.ToString("yyyyMMdd"))
             {
-                _LogFileName = string.Format("{0}\\{1}.log", LogPath, System.DateTime.Now.ToString("yyyyMMdd"));
+                _LogFileName = string.Format("{0}\\{1}.log", _LogPath, System.DateTime.Now.ToString("yyyyMMdd"));
             }
             // Runs on every write, so a file that grew past the size limit since the last write is
             // replaced by the next numbered file.
@@ -242,16 +241,15 @@ namespace AUTO3DES
         [MethodImpl(MethodImplOptions.Synchronized)]
         private string GetErrorLogFileName()
         {
-            string LogPath = _LogPath;
-            if (!Directory.Exists(LogPath))
+            if (!Directory.Exists(_LogPath))
             {
-                Directory.CreateDirectory(LogPath);
+                Directory.CreateDirectory(_LogPath);
             }
 
             // 當Now為昨天天(a.Substring(0, 8):CreateTime.ToString("yyyyMMdd"))，重新建立_LogFileName log檔名為今天(ToString("yyyyMMdd")。
             if (string.IsNullOrEmpty(_ErrorLogFileName) || _ErrorLogFileName.Substring(0, 8) != System.DateTime.Now.ToString("yyyyMMdd"))
             {
-                _ErrorLogFileName = string.Format("{0}\\{1}_ERROR.log", LogPath, System.DateTime.Now.ToString("yyyyMMdd"));
+                _ErrorLogFileName = string.Format("{0}\\{1}_ERROR.log", _LogPath, System.DateTime.Now.ToString("yyyyMMdd"));
             }
             _ErrorLogFileName = GetNextLogFile(_ErrorLogFileName);
             return _ErrorLogFileName;
@@ -459,9 +457,7 @@ namespace AUTO3DES
                 id = " ";
 
             StackTrace stackTrace = new StackTrace();
-            int frameIndex = 2;
-
-            frameIndex += 1;
+            int frameIndex = 3;
             // Skips the frames of this logger's own call chain so the recorded caller is outside
             // it; if a WriteLog overload gains or loses a nesting level this offset must change or
             // the wrong method is logged.

@@ -190,9 +190,9 @@ Friend Class MDIfrmAPMain
 
         Dim objSelectBatch As New frmSelectBatch
 
-        ' frmSelectBatch.Display receives 2 from Edit, 3 from Delete, 4 from Enquire and 14 from
-        ' Old Batch.
-        Call objSelectBatch.Display(3)
+        ' frmSelectBatch.Display receives TASK_EDIT from Edit, TASK_DELETE from Delete,
+        ' TASK_INQUIRE from Enquire and TASK_IMPORT_BATCH from Old Batch.
+        Call objSelectBatch.Display(TASK_DELETE)
 
         Logger.GetInstance().WriteLog("APMain.mnuDelete_Click end", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
 	End Sub
@@ -228,7 +228,7 @@ Friend Class MDIfrmAPMain
 
         Dim objSelectBatch As New frmSelectBatch
 
-        Call objSelectBatch.Display(4)
+        Call objSelectBatch.Display(TASK_INQUIRE)
 
         Logger.GetInstance().WriteLog("mnuEnquire_Click end", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
 	End Sub
@@ -269,7 +269,7 @@ Friend Class MDIfrmAPMain
 
         Dim objGenFile As New frmGenFile
 
-        Call objGenFile.Display(23)
+        Call objGenFile.Display(TASK_GEN_CGU)
 
         Logger.GetInstance().WriteLog("mnuGenCGUFile_Click end", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
 	End Sub
@@ -289,7 +289,7 @@ Friend Class MDIfrmAPMain
 
         Dim objGenFile As New frmGenFile
 
-        Call objGenFile.Display(21)
+        Call objGenFile.Display(TASK_GEN_PAY)
 
         Logger.GetInstance().WriteLog("mnuGenerateFile_Click end", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
     End Sub
@@ -375,9 +375,9 @@ Friend Class MDIfrmAPMain
 
         Dim objSelectBatch As New frmSelectBatch
 
-        Call objSelectBatch.Display(14)
+        Call objSelectBatch.Display(TASK_IMPORT_BATCH)
 
-        Logger.GetInstance().WriteLog("mnuOldBatch_Click end, task:" & 14, LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
+        Logger.GetInstance().WriteLog("mnuOldBatch_Click end, task:" & TASK_IMPORT_BATCH, LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
     End Sub
 
 
@@ -434,7 +434,7 @@ Friend Class MDIfrmAPMain
 
         Dim objSelectBatch As New frmSelectBatch
 
-        Call objSelectBatch.Display(2)
+        Call objSelectBatch.Display(TASK_EDIT)
 
         Logger.GetInstance().WriteLog("mnuOpen_Click end", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
     End Sub
@@ -686,7 +686,7 @@ Friend Class MDIfrmAPMain
 
         Dim objGenMCQ As New frmGenMCQ
 
-        Call objGenMCQ.Display(24)
+        Call objGenMCQ.Display(TASK_GEN_MCQ)
     End Sub
 
 

@@ -1,8 +1,8 @@
 Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 
 ''' <summary>
-''' File > Generate File: Display(21) writes a payment batch as an encrypted .PY2 file,
-''' Display(23) a direct-debit batch as a .CGU file.
+''' File > Generate File: Display(TASK_GEN_PAY) writes a payment batch as an encrypted .PY2 file,
+''' Display(TASK_GEN_CGU) a direct-debit batch as a .CGU file.
 ''' </summary>
 Friend Class frmGenFile
     Inherits System.Windows.Forms.Form

@@ -77,7 +77,7 @@ Friend Class frmInputTxnMCQ
 
         MSFlexGrid1.AddItem("")
 
-        If nAction = 1 Then
+        If nAction = ACTION_ADD Then
             txtPayeeName1.Text = ""
             txtPayeeName2.Text = ""
             txtMailAddr1.Text = ""
@@ -192,12 +192,12 @@ Friend Class frmInputTxnMCQ
         End If
 
         ' Save and Add New is offered only in add (1) and duplicate (5) modes.
-        cmdNext.Visible = (nAction = 1 Or nAction = 5)
+        cmdNext.Visible = (nAction = ACTION_ADD Or nAction = ACTION_DUPLICATE)
 
         ' Assigning a Boolean to a Short stores True as -1 and False as 0, so each Not nAtmp below
         ' is a bitwise Not giving 0 or -1, which convert back to False or True. If True were ever
         ' stored as 1, Not would give -2, still True, and nothing would be disabled.
-        nAtmp = nAction = 3
+        nAtmp = nAction = ACTION_DELETE
         cmdDelete.Visible = nAtmp
         cmdSave.Visible = Not nAtmp
         txtPayeeName1.Enabled = Not nAtmp
@@ -218,28 +218,28 @@ Friend Class frmInputTxnMCQ
         txtEmail.Enabled = Not nAtmp
         txtFaxNo.Enabled = Not nAtmp
 
-        If nAction = 3 Then
+        If nAction = ACTION_DELETE Then
             txtPickLoc.Enabled = False
         End If
 
         DisableInv()
 
-        If nAction = 1 Or nAction = 5 Then
+        If nAction = ACTION_ADD Or nAction = ACTION_DUPLICATE Then
             VB6.SetDefault(cmdNext, True)
-        ElseIf nAction = 3 Then
+        ElseIf nAction = ACTION_DELETE Then
             VB6.SetDefault(cmdSave, True)
         Else
             VB6.SetDefault(cmdSave, True)
         End If
 
         Select Case nAction
-            Case 1
+            Case ACTION_ADD
                 sAction = "ADD"
-            Case 3
+            Case ACTION_DELETE
                 sAction = "DELETE"
-            Case 5
+            Case ACTION_DUPLICATE
                 sAction = "DUPLICATE"
-            Case 2
+            Case ACTION_EDIT
                 sAction = "EDIT"
             Case Else
                 sAction = ""
@@ -545,7 +545,7 @@ L1:
 
         ' Only add mode clears the fields. In duplicate mode they stay filled, so the next record
         ' starts as a copy.
-        If nmAction = 1 Then
+        If nmAction = ACTION_ADD Then
             txtPayeeName1.Text = ""
             txtPayeeName2.Text = ""
             txtMailAddr1.Text = ""

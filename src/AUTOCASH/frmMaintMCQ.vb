@@ -8,7 +8,7 @@ Friend Class frmMaintMCQ
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Set by Display; 4 opens the form for enquiry only.
+    ''' Set by Display; TASK_INQUIRE opens the form for enquiry only.
     ''' </summary>
     Private nmTask As Short
     ''' <summary>

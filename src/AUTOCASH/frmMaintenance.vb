@@ -4,7 +4,7 @@ Friend Class frmMaintenance
     Inherits System.Windows.Forms.Form
     Private smTxType As String 'Hold the transaction type found in input file e.g. 08
     ''' <summary>
-    ''' Set by Display; 4 opens the form for enquiry only.
+    ''' Set by Display; TASK_INQUIRE opens the form for enquiry only.
     ''' </summary>
     Private nmTask As Short
     ''' <summary>
@@ -60,7 +60,7 @@ Friend Class frmMaintenance
 
     Private Sub cmdAdd_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAdd.Click
         Dim frm_InputTxn As New frmInputTxn()
-        frm_InputTxn.Display(1, smTxType, "", "", "", "")
+        frm_InputTxn.Display(ACTION_ADD, smTxType, "", "", "", "")
 
     End Sub
 
@@ -81,7 +81,7 @@ Friend Class frmMaintenance
         ' Cells 3, 7, 8 and 10 are SpACName, SptmpACNo, SpAmtDesc and SpPayRef, following the
         ' designer column order and BindGridView. Reordering the grid columns changes what the
         ' dialog receives.
-        frm_InputTxn.Display(3, smTxType, dgvAmount.SelectedRows(0).Cells(3).Value, dgvAmount.SelectedRows(0).Cells(7).Value,
+        frm_InputTxn.Display(ACTION_DELETE, smTxType, dgvAmount.SelectedRows(0).Cells(3).Value, dgvAmount.SelectedRows(0).Cells(7).Value,
                              dgvAmount.SelectedRows(0).Cells(8).Value, dgvAmount.SelectedRows(0).Cells(10).Value)
         Logger.GetInstance.WriteLog("cmdDelete_Click end", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
     End Sub
@@ -99,7 +99,7 @@ Friend Class frmMaintenance
         End If
 
         Dim frm_InputTxn As New frmInputTxn()
-        frm_InputTxn.Display(5, smTxType, dgvAmount.SelectedRows(0).Cells(3).Value, dgvAmount.SelectedRows(0).Cells(7).Value,
+        frm_InputTxn.Display(ACTION_DUPLICATE, smTxType, dgvAmount.SelectedRows(0).Cells(3).Value, dgvAmount.SelectedRows(0).Cells(7).Value,
                              dgvAmount.SelectedRows(0).Cells(8).Value, dgvAmount.SelectedRows(0).Cells(10).Value)
         Logger.GetInstance.WriteLog("cmdDuplicate_Click end", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
     End Sub
@@ -117,7 +117,7 @@ Friend Class frmMaintenance
         End If
 
         Dim frm_InputTxn As New frmInputTxn()
-        frm_InputTxn.Display(2, smTxType, dgvAmount.SelectedRows(0).Cells(3).Value, dgvAmount.SelectedRows(0).Cells(7).Value,
+        frm_InputTxn.Display(ACTION_EDIT, smTxType, dgvAmount.SelectedRows(0).Cells(3).Value, dgvAmount.SelectedRows(0).Cells(7).Value,
                              dgvAmount.SelectedRows(0).Cells(8).Value, dgvAmount.SelectedRows(0).Cells(10).Value)
         Logger.GetInstance.WriteLog("cmdEdit_Click end", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
     End Sub
@@ -214,9 +214,9 @@ Friend Class frmMaintenance
 
         ' The BATCH menu stays off while this form is open. FormClosed turns it back on.
         MDIfrmAPMain.MenuEnable("BATCH", False)
-        ' Task 4 opens the batch read-only. Every editing button is disabled and the IMPORT menu
+        ' TASK_INQUIRE opens the batch read-only. Every editing button is disabled and the IMPORT menu
         ' is left off.
-        If nmTask = 4 Then
+        If nmTask = TASK_INQUIRE Then
             fraButtons.Enabled = False
             cmdAdd.Enabled = False
             cmdEdit.Enabled = False

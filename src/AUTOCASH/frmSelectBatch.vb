@@ -19,25 +19,25 @@ Friend Class frmSelectBatch
         Logger.GetInstance.WriteLog("SelectBatch load event start, Task type:" & nmTask, LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
 
         tblAPHeader.ConnectionString = clsDBHelper.GetConnectString("ACMASTER.MDB", "DHBG0000")
-        ' nmTask is 2 edit, 3 delete, 4 enquire or 14 import, and must be set before the form
-        ' loads.
+        ' nmTask is TASK_EDIT, TASK_DELETE, TASK_INQUIRE or TASK_IMPORT_BATCH, and must be set
+        ' before the form loads.
         Select Case nmTask
-            Case 3
+            Case TASK_DELETE
                 Me.Text = "Delete Batch"
                 smSQL = "select FpFileName as name1, FpTxTypeDesc as name2, FpRef as name3 " & _
                     "from APHEADER Union select batch_id as name1, 'Manager Cheque Issuance' as name2, batch_name as name3 " & _
                         "from BatchHeader"
-            Case 2
+            Case TASK_EDIT
                 Me.Text = "Edit Batch"
                 smSQL = "select FpFileName as name1, FpTxTypeDesc as name2, FpRef as name3 " & _
                     "from APHEADER Union select batch_id as name1, 'Manager Cheque Issuance' as name2, batch_name as name3 " & _
                         "from BatchHeader"
-            Case 4
+            Case TASK_INQUIRE
                 Me.Text = "Enquire Batch"
                 smSQL = "select FpFileName as name1, FpTxTypeDesc as name2, FpRef as name3 " & _
                     "from APHEADER Union select batch_id as name1, 'Manager Cheque Issuance' as name2, batch_name as name3 " & _
                         "from BatchHeader"
-            Case 14
+            Case TASK_IMPORT_BATCH
                 Me.Text = "Import Batch"
                 ' Type "81" is the cheque batch type; import lists only batches of the current
                 ' type's store and leaves out the current batch, so a batch cannot be imported
@@ -77,7 +77,7 @@ Friend Class frmSelectBatch
         If dgvBatch.Rows.Count > 0 Then
             If dgvBatch.SelectedRows.Count > 0 Then
                 Select Case nmTask
-                    Case 3
+                    Case TASK_DELETE
                         sgCurFileName = dgvBatch.SelectedRows(0).Cells(0).Value
 
                         If sgCurFileName = "" Then
@@ -102,7 +102,7 @@ Friend Class frmSelectBatch
                         ' left.
                         frmSelectBatch_Load(New Object, New System.EventArgs)
 
-                    Case 2, 4
+                    Case TASK_EDIT, TASK_INQUIRE
                         sgCurFileName = dgvBatch.SelectedRows(0).Cells(0).Value
 
                         If sgCurFileName = "" Then
@@ -119,7 +119,7 @@ Friend Class frmSelectBatch
                             frmMaintenance.Display(nmTask)
                         End If
 
-                    Case 14
+                    Case TASK_IMPORT_BATCH
                         ' A different transaction type only warns; answering Yes still imports the
                         ' batch.
                         If dgvBatch.SelectedRows(0).Cells(1).Value <> txnCode_to_Desc((sgCurTxType)) Then

@@ -7,7 +7,7 @@ Friend Class frmUserProfile
 
         Dim frmUserInput As frmInputUser
         frmUserInput = New frmInputUser
-        frmUserInput.Display(1, "", "", "", "", "")
+        frmUserInput.Display(ACTION_ADD, "", "", "", "", "")
 
     End Sub
 
@@ -27,7 +27,7 @@ Friend Class frmUserProfile
         Logger.GetInstance().WriteLog("cmdDelete_Click: delete user", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
         Dim fup As frmInputUser = New frmInputUser
         '3-delete(userID, userName, grading, password, access)
-        fup.Display(3, dgvProfile.SelectedRows(0).Cells(0).Value, dgvProfile.SelectedRows(0).Cells(1).Value, dgvProfile.SelectedRows(0).Cells(2).Value, dgvProfile.SelectedRows(0).Cells(4).Value, dgvProfile.SelectedRows(0).Cells(5).Value)
+        fup.Display(ACTION_DELETE, dgvProfile.SelectedRows(0).Cells(0).Value, dgvProfile.SelectedRows(0).Cells(1).Value, dgvProfile.SelectedRows(0).Cells(2).Value, dgvProfile.SelectedRows(0).Cells(4).Value, dgvProfile.SelectedRows(0).Cells(5).Value)
 
     End Sub
 
@@ -42,7 +42,7 @@ Friend Class frmUserProfile
         Dim fup As frmInputUser = New frmInputUser
         ' This uses the same column indices as delete, so the stored password hash is passed
         ' through, not a plain password.
-        fup.Display(2, dgvProfile.SelectedRows(0).Cells(0).Value, dgvProfile.SelectedRows(0).Cells(1).Value, dgvProfile.SelectedRows(0).Cells(2).Value, dgvProfile.SelectedRows(0).Cells(4).Value, dgvProfile.SelectedRows(0).Cells(5).Value)
+        fup.Display(ACTION_EDIT, dgvProfile.SelectedRows(0).Cells(0).Value, dgvProfile.SelectedRows(0).Cells(1).Value, dgvProfile.SelectedRows(0).Cells(2).Value, dgvProfile.SelectedRows(0).Cells(4).Value, dgvProfile.SelectedRows(0).Cells(5).Value)
 
     End Sub
 
@@ -70,7 +70,7 @@ Friend Class frmUserProfile
         Me.Height = CInt(Microsoft.VisualBasic.Compatibility.VB6.Support.TwipsToPixelsY(7150))
         Me.Width = CInt(Microsoft.VisualBasic.Compatibility.VB6.Support.TwipsToPixelsX(10100))
 
-        nmAction = 4
+        nmAction = ACTION_INQUIRE
 
         tblUserProfile.ConnectionString = clsDBHelper.GetConnectString("ACMASTER.MDB", "DB_PASSWORD_PLACEHOLDER")
         tblUserProfile.RecordSource = "select * from UserProfile"
@@ -172,7 +172,7 @@ Friend Class frmUserProfile
             'refresh ADODC and add record
             clsDBHelper.ADODCRefresh(tblUserProfile)
 
-            If nAction = 1 Then 'Add
+            If nAction = ACTION_ADD Then
                 If tblUserProfile.Recordset.EOF = False Then
                     tblUserProfile.Recordset.MoveLast()
                 End If
@@ -189,7 +189,7 @@ Friend Class frmUserProfile
                 tblUserProfile.Recordset.Update()
                 tblUserProfile.Recordset.MoveNext()
                 Call Reflesh_DGV(sUserID)
-            ElseIf nAction = 2 Then 'Update
+            ElseIf nAction = ACTION_EDIT Then
                 tblUserProfile.Recordset.Find("UserID='" & fnt_TailorSingleQuote(sUserID) & "'")
                 tblUserProfile.Recordset.Fields("UserName").Value = sUserName
                 tblUserProfile.Recordset.Fields("Grading").Value = sRole
@@ -200,7 +200,7 @@ Friend Class frmUserProfile
                 tblUserProfile.Recordset.Fields("Access").Value = sAccess
                 tblUserProfile.Recordset.Update()
                 Call Reflesh_DGV(sUserID)
-            ElseIf nAction = 3 Then 'Delete
+            ElseIf nAction = ACTION_DELETE Then
                 tblUserProfile.Recordset.Find("UserID='" & fnt_TailorSingleQuote(sUserID) & "'")
                 tblUserProfile.Recordset.Delete()
                 tblUserProfile.Recordset.MoveNext()

@@ -122,7 +122,7 @@ Friend Class frmDefaultSettings
         txtDefFileName.Text = tblSystemPara.Recordset.Fields("defFileName").Value
 
         sAcType = tblSystemPara.Recordset.Fields("defACNO").Value
-        sDefault = Trim(sAcType) & VB.Right("___-___-_______________________________", 39 - Len(Trim(sAcType)))
+        sDefault = Trim(sAcType) & VB.Right(Null_ACNO, 39 - Len(Trim(sAcType)))
         mskDefACNO.Text = sDefault
 
         txtDefACName.Text = tblSystemPara.Recordset.Fields("defACName").Value

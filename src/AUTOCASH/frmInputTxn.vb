@@ -122,7 +122,7 @@ Friend Class frmInputTxn
             ' Pads the trimmed account number with underscores to the 39 characters of the mask.
             ' For example, "004-123-456789" (14 characters) gets 25 underscores. A trimmed sACNo
             ' longer than 39 characters gives Right a negative length, which raises an error.
-            sFormat = Trim(sACNo) & VB.Right("___-___-_______________________________", 39 - Len(Trim(sACNo)))
+            sFormat = Trim(sACNo) & VB.Right(Null_ACNO, 39 - Len(Trim(sACNo)))
             mskACNO.Text = sFormat
 
             'Amount  ==> 0.00

@@ -85,7 +85,7 @@ Friend Class frmInputTxnMCQ
             txtMailAddr3.Text = ""
             txtMailAddr4.Text = ""
 
-            mskValueDate.Text = "____/__/__"
+            mskValueDate.Text = Null_ValueDate
 
             mskAmount.Text = VB6.Format(0, "#,###,###,###,##0.00")
             mskAmountClipText = mskAmount.Text
@@ -552,7 +552,7 @@ L1:
             txtMailAddr2.Text = ""
             txtMailAddr3.Text = ""
             txtMailAddr4.Text = ""
-            mskValueDate.Text = "____/__/__"
+            mskValueDate.Text = Null_ValueDate
             mskAmount.Text = VB6.Format(0, "#,###,###,###,##0.00")
             mskAmountClipText = mskAmount.Text
             cboDeliMethod.SelectedIndex = 0

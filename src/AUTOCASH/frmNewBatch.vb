@@ -230,7 +230,7 @@ Friend Class frmNewBatch
         ' The default account is padded with the tail of the 39-character template so it fills the
         ' whole mask. For example, a 12-character default gets the last 27 template characters
         ' appended.
-        mskACNO.Text = Trim(sMskAcNo) & Microsoft.VisualBasic.Right("___-___-_______________________________", 39 - Len(Trim(sMskAcNo)))
+        mskACNO.Text = Trim(sMskAcNo) & Microsoft.VisualBasic.Right(Null_ACNO, 39 - Len(Trim(sMskAcNo)))
 
         txtRef.Text = tblSystemPara.Recordset("DefRef").Value
         Dim s As String

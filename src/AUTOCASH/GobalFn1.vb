@@ -265,16 +265,16 @@ Err_Handler:
     '######################################################################
     'Function Name  : fnt_DesResultMessage
     'Description    : The message for an AUTO3DES.clsDes return code, as ImportPAYfile shows it
-    'Parameters     : Return code (not 0)
+    'Parameters     : Return code (not RC_OK)
     'Return Value   : String
     '######################################################################
     Public Function fnt_DesResultMessage(ByVal n_Code As Short) As String
         Select Case n_Code
-            Case 101
+            Case AUTO3DES.clsDes.RC_SOURCE_NOT_FOUND
                 fnt_DesResultMessage = "source file not found."
-            Case 102
+            Case AUTO3DES.clsDes.RC_SOURCE_INVALID
                 fnt_DesResultMessage = "source file invalid."
-            Case 201
+            Case AUTO3DES.clsDes.RC_DEST_PATH_NOT_FOUND
                 fnt_DesResultMessage = "destination file path not found."
             Case Else
                 fnt_DesResultMessage = "system error."

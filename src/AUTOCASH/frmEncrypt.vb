@@ -29,7 +29,7 @@ Friend Class frmEncrypt
         End If
         Dim objclsDes As New AUTO3DES.clsDes
         Dim sReturnCode As Short = objclsDes.encrypt(Trim(txtSourceFile.Text), Trim(txtDestFile.Text), "YOUR_DES_KEY")
-        If sReturnCode = 0 Then
+        If sReturnCode = AUTO3DES.clsDes.RC_OK Then
             MsgBox("File (" & Trim(txtDestFile.Text) & ") is encrypted successfully", vbInformation, "Encrypt File")
             Me.Close()
         Else

@@ -118,8 +118,8 @@ Friend Class frmGenFile
         Dim objclsDes As New AUTO3DES.clsDes
         Dim sReturnCode As Short = objclsDes.encrypt(sPlainFile, sFile, "YOUR_DES_KEY")
         Kill(sPlainFile)
-        If sReturnCode <> 0 Then MsgBox(fnt_DesResultMessage(sReturnCode))
-        Return sReturnCode = 0
+        If sReturnCode <> AUTO3DES.clsDes.RC_OK Then MsgBox(fnt_DesResultMessage(sReturnCode))
+        Return sReturnCode = AUTO3DES.clsDes.RC_OK
     End Function
 
     Private Sub ShowProgress(ByVal nDone As Integer, ByVal nTotal As Integer)

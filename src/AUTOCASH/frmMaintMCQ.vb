@@ -354,7 +354,7 @@ Friend Class frmMaintMCQ
         Dim sDecFile As String = My.Application.Info.DirectoryPath & "\mcqtemp.tmp"
         Dim objclsDes As New AUTO3DES.clsDes
         Dim sReturnCode As Short = objclsDes.decrypt(sFileName, sDecFile, "YOUR_DES_KEY")
-        If sReturnCode <> 0 Then
+        If sReturnCode <> AUTO3DES.clsDes.RC_OK Then
             MsgBox(fnt_DesResultMessage(sReturnCode))
             Exit Sub
         End If

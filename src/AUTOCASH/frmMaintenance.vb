@@ -718,14 +718,14 @@ Friend Class frmMaintenance
 
         ' A non-zero return code means nothing was decrypted. The cursor is reset before leaving,
         ' because the wait cursor was set above.
-        If sReturnCode <> 0 Then
+        If sReturnCode <> AUTO3DES.clsDes.RC_OK Then
             Me.Cursor = System.Windows.Forms.Cursors.Default
             Select Case sReturnCode
-                Case 101
+                Case AUTO3DES.clsDes.RC_SOURCE_NOT_FOUND
                     MsgBox("source file not found.")
-                Case 102
+                Case AUTO3DES.clsDes.RC_SOURCE_INVALID
                     MsgBox("source file invalid.")
-                Case 201
+                Case AUTO3DES.clsDes.RC_DEST_PATH_NOT_FOUND
                     MsgBox("destination file path not found.")
                 Case Else
                     MsgBox("system error.")

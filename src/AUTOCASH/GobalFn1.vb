@@ -12,16 +12,16 @@ Module GobalFn1
         ' Any failure while reading the active control falls through to the handler, which returns
         ' the 0 already set below.
         On Error GoTo Err_Handler
-        Dim I_Font As System.Windows.Forms.Control
+        Dim ctlActive As System.Windows.Forms.Control
         ' Default result 0 means "do not bypass". It also covers the case of no active control,
         ' because TypeOf Nothing Is Button is False.
         fnt_BypassLostFocus = 0
-        I_Font = VB6.GetActiveControl()
-        If TypeOf I_Font Is System.Windows.Forms.Button Then
+        ctlActive = VB6.GetActiveControl()
+        If TypeOf ctlActive Is System.Windows.Forms.Button Then
             ' Returns -1 only for a button whose caption is exactly "Cancel" or "Exit", so that
             ' LostFocus checks can be skipped. The match is case-sensitive, so a caption such as
             ' "&Cancel" does not match.
-            If I_Font.Text = "Cancel" Or I_Font.Text = "Exit" Then fnt_BypassLostFocus = -1
+            If ctlActive.Text = "Cancel" Or ctlActive.Text = "Exit" Then fnt_BypassLostFocus = -1
         End If
         Exit Function
 Err_Handler:

@@ -157,8 +157,7 @@ Public Class Logger
     Public Function WriteLog(ByVal DataCol As Hashtable, Optional eLogType As LogType = LogType.Trace) As Boolean
         Dim bOk As Boolean = DataCol.Count > 0
         If DataCol.Count > 0 Then
-            Dim kys = DataCol.Keys
-            For Each key In kys
+            For Each key In DataCol.Keys
                 Dim obj = DataCol.Item(key)
                 Select Case TypeName(obj)
                     Case "String", "Nothing"
@@ -487,16 +486,16 @@ Public Class Logger
         Dim xml As String
         Dim mybyte() As Byte = ms.GetBuffer()
         ' The bytes are decoded as ASCII, so characters outside ASCII come out as '?'.
-        Dim aa As ASCIIEncoding = New ASCIIEncoding()
-        Dim mychar() As Char = aa.GetChars(mybyte, 0, CInt(ms.Length))
+        Dim ascii As ASCIIEncoding = New ASCIIEncoding()
+        Dim mychar() As Char = ascii.GetChars(mybyte, 0, CInt(ms.Length))
         ' Only the first character of CrLf, the carriage return, is kept. Each CR and the
         ' character after it become null characters, which keeps the XML on one log line.
-        Dim o As Char = ControlChars.CrLf
-        Dim w As Char = ControlChars.NullChar
+        Dim cr As Char = ControlChars.CrLf
+        Dim nullChar As Char = ControlChars.NullChar
         For i As Integer = 0 To mychar.Length - 1
-            If mychar(i) = o Then
-                mychar(i) = w
-                mychar(i + 1) = w
+            If mychar(i) = cr Then
+                mychar(i) = nullChar
+                mychar(i + 1) = nullChar
             End If
         Next
 

@@ -22,10 +22,10 @@ Friend Class MDIfrmAPMain
     ''' </summary>
     Private Sub ctlToolbar_ButtonClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles keyDelBatch.Click, keyGenFile.Click, keyPrintReport.Click, keyNewBatch.Click, keyOpenBatch.Click, keyDupBatch.Click, keyExit.Click, keyLogoff.Click, keyEncryptFile.Click, _ctlToolbar_Button5.Click, _ctlToolbar_Button8.Click, _ctlToolbar_Button10.Click
         Dim eventSenderItem As ToolStripItem = CType(eventSender, ToolStripItem)
-        Dim bRtn As String = ""
+        Dim sTemp As String = ""
 
         ' Clears the message panel before any action runs.
-        Call Message(bRtn)
+        Call Message(sTemp)
 
         Logger.GetInstance().WriteLog("APMain.ctlToolbar_ButtonClick start:" & eventSenderItem.Name, LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
 

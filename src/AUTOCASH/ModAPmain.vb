@@ -223,9 +223,8 @@ Module ModAPmain
         End If
     End Sub
     Public Function EnableDisable(ByVal txtIDLevel As String)
-        ' The main form; its toolbar items count from 0 where the VB6 buttons counted from 1.
-        Dim frmChangePassword As Object = MDIfrmAPMain
-        With frmChangePassword
+        ' The toolbar items count from 0 where the VB6 buttons counted from 1.
+        With MDIfrmAPMain
             If txtIDLevel = "S" Then
                 .mnuNew.Enabled = False
                 .mnuDelete.Enabled = False

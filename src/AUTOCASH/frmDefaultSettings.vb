@@ -113,27 +113,27 @@ Friend Class frmDefaultSettings
     End Sub
 
     Private Sub frmDefaultSettings_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        Dim sBank As String
-        Dim sAcType As String
+        Dim sPayCode As String
+        Dim sAcNo As String
         Dim sDefault As String
 
         tblSystemPara.ConnectionString = clsDBHelper.GetConnectString("acmaster.mdb", "<DB_PASSWORD>")
         tblSystemPara.Refresh()
         txtDefFileName.Text = tblSystemPara.Recordset.Fields("defFileName").Value
 
-        sAcType = tblSystemPara.Recordset.Fields("defACNO").Value
-        sDefault = Trim(sAcType) & VB.Right(Null_ACNO, 39 - Len(Trim(sAcType)))
+        sAcNo = tblSystemPara.Recordset.Fields("defACNO").Value
+        sDefault = Trim(sAcNo) & VB.Right(Null_ACNO, 39 - Len(Trim(sAcNo)))
         mskDefACNO.Text = sDefault
 
         txtDefACName.Text = tblSystemPara.Recordset.Fields("defACName").Value
         txtDefRef.Text = tblSystemPara.Recordset.Fields("defRef").Value
-        sBank = Mid(tblSystemPara.Recordset.Fields("DefPayCode").Value, 1, 2)
+        sPayCode = Mid(tblSystemPara.Recordset.Fields("DefPayCode").Value, 1, 2)
 
-        If sBank = "08" Then
+        If sPayCode = "08" Then
             cboDefPayCode.SelectedIndex = 0
-        ElseIf sBank = "20" Then
+        ElseIf sPayCode = "20" Then
             cboDefPayCode.SelectedIndex = 1
-        ElseIf sBank = "22" Then
+        ElseIf sPayCode = "22" Then
             cboDefPayCode.SelectedIndex = 2
         Else
             cboDefPayCode.SelectedIndex = 3

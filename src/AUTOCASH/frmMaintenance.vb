@@ -691,7 +691,7 @@ Friend Class frmMaintenance
         Dim FP_REC As Header_Record
         Dim SP_REC As Detail_Record
         Dim sBuffer As String
-        Dim sEncFile As String
+        Dim sDecFile As String
         Dim Ok_OK As Boolean
         Dim sReturnCode As Short
         Dim sRejReason As String
@@ -707,12 +707,12 @@ Friend Class frmMaintenance
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         ' The file is decrypted to a fixed temporary name in the application folder and deleted
         ' after reading.
-        sEncFile = My.Application.Info.DirectoryPath & "\aptemp.tmp"
+        sDecFile = My.Application.Info.DirectoryPath & "\aptemp.tmp"
 
         Logger.GetInstance.WriteLog("AUTO3DES.clsDes.decrypt start", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
 
         Dim objclsDes As New AUTO3DES.clsDes
-        sReturnCode = objclsDes.decrypt(sFileName, sEncFile, "YOUR_DES_KEY")
+        sReturnCode = objclsDes.decrypt(sFileName, sDecFile, "YOUR_DES_KEY")
 
         Logger.GetInstance.WriteLog("AUTO3DES.clsDes.decrypt end", LogType.Trace, "", "", "", EntryStatus.PROCESS, "")
 
@@ -734,7 +734,7 @@ Friend Class frmMaintenance
             Exit Sub
         End If
 
-        FileOpen(1, sEncFile, OpenMode.Input)
+        FileOpen(1, sDecFile, OpenMode.Input)
 
         sBuffer = LineInput(1)
 
@@ -759,7 +759,7 @@ Friend Class frmMaintenance
         If Val(CStr(FP_REC.PY_CD)) <> Val(lblCode.Text) Then
             If MsgBox("Transaction type mismatch. Proceed or not?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Import Data") = MsgBoxResult.No Then
                 FileClose(1)
-                If Dir(sEncFile, FileAttribute.Normal) <> "" Then Kill(sEncFile)
+                If Dir(sDecFile, FileAttribute.Normal) <> "" Then Kill(sDecFile)
                 Me.Cursor = System.Windows.Forms.Cursors.Default
                 Exit Sub
             End If
@@ -845,7 +845,7 @@ Friend Class frmMaintenance
 
         FileClose(1)
         ' Dir is checked first because Kill raises an error when the file does not exist.
-        If Dir(sEncFile, FileAttribute.Normal) <> "" Then Kill(sEncFile)
+        If Dir(sDecFile, FileAttribute.Normal) <> "" Then Kill(sDecFile)
         Me.Cursor = System.Windows.Forms.Cursors.Default
 
         Dim sFile As String

@@ -320,7 +320,7 @@ Friend Class frmInputTxn
         ' The character is uppercased before fnt01_CheckValidChar checks it, so lowercase input is
         ' stored as uppercase.
         KeyAscii = Asc(UCase(Chr(KeyAscii)))
-        If fnt01_CheckValidChar((KeyAscii)) Then
+        If fnt01_CheckValidChar(KeyAscii) Then
         Else
             MsgBox("The """ & Chr(KeyAscii) & """ character is not acceptable", MsgBoxStyle.Exclamation, "Invalid Character")
             ' Chr(0) together with Handled = True discards the keystroke.
@@ -337,7 +337,7 @@ Friend Class frmInputTxn
     Private Sub txtRef_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtRef.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         KeyAscii = Asc(UCase(Chr(KeyAscii)))
-        If fnt01_CheckValidChar((KeyAscii)) Then
+        If fnt01_CheckValidChar(KeyAscii) Then
         Else
             MsgBox("The """ & Chr(KeyAscii) & """ character is not acceptable", MsgBoxStyle.Exclamation, "Invalid Character")
             KeyAscii = 0

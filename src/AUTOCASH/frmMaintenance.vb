@@ -195,7 +195,7 @@ Friend Class frmMaintenance
         lblTxType.Text = tblAPHeader.Recordset.Fields("fpTxTypeDesc").Value
         ' smTxType is the first two characters of fpPayCode, for example "08". The import
         ' procedures refuse to run while it is empty.
-        smTxType = Mid(CType(tblAPHeader.Recordset.Fields("fpPayCode").Value, String), 1, 2)
+        smTxType = Mid(tblAPHeader.Recordset.Fields("fpPayCode").Value, 1, 2)
         lblACNo.Text = tblAPHeader.Recordset.Fields("fptmpacno").Value
         lblACName.Text = tblAPHeader.Recordset.Fields("fpcompname").Value
         lblRef.Text = tblAPHeader.Recordset.Fields("fpref").Value
@@ -426,7 +426,7 @@ Friend Class frmMaintenance
                 nCnt2 = nCnt2 + 1
                 If Not tblImportRptDetail.Recordset.EOF Then tblImportRptDetail.Recordset.MoveLast()
                 tblImportRptDetail.Recordset.AddNew()
-                tblImportRptDetail.Recordset.Fields("LineNo").Value = CShort(nCnt1 + nCnt2) + 1
+                tblImportRptDetail.Recordset.Fields("LineNo").Value = nCnt1 + nCnt2 + 1
                 tblImportRptDetail.Recordset.Fields("ACNo").Value = Strings.Left(Trim(sAcNumber), 50)
                 tblImportRptDetail.Recordset.Fields("ACName").Value = Strings.Left(Trim(sACName), 140)
                 tblImportRptDetail.Recordset.Fields("Amount").Value = Strings.Left(Trim(sAmount), 50)
@@ -458,7 +458,7 @@ Friend Class frmMaintenance
         tblImportRptHeader.Recordset.Fields("BatchACNo").Value = lblACNo.Text
         tblImportRptHeader.Recordset.Fields("BatchACName").Value = lblACName.Text
         tblImportRptHeader.Recordset.Fields("TxType").Value = lblTxType.Text
-        tblImportRptHeader.Recordset.Fields("TotalCount").Value = CShort(nCnt1 + nCnt2)
+        tblImportRptHeader.Recordset.Fields("TotalCount").Value = nCnt1 + nCnt2
 
         tblImportRptHeader.Recordset.Fields("InsertCount").Value = nCnt1
         tblImportRptHeader.Recordset.Fields("RejectCount").Value = nCnt2
@@ -482,7 +482,7 @@ Friend Class frmMaintenance
 
         APDetailRecordSet.OpenRecordset(DAO.RecordsetTypeEnum.dbOpenDynaset)
 
-        MDIfrmAPMain.Message("The number of records imported = " & CShort(nCnt1))
+        MDIfrmAPMain.Message("The number of records imported = " & nCnt1)
 
         BindGridView(APDetailRecordSet)
         CalculateTotal()
@@ -621,7 +621,7 @@ Friend Class frmMaintenance
 
                 If Not tblImportRptDetail.Recordset.EOF Then tblImportRptDetail.Recordset.MoveLast()
                 tblImportRptDetail.Recordset.AddNew()
-                tblImportRptDetail.Recordset.Fields("LineNo").Value = CShort(nCnt1 + nCnt2) + 1
+                tblImportRptDetail.Recordset.Fields("LineNo").Value = nCnt1 + nCnt2 + 1
                 tblImportRptDetail.Recordset.Fields("ACNo").Value = Strings.Left(Trim(sACNoX), 50)
                 tblImportRptDetail.Recordset.Fields("ACName").Value = Strings.Left(Trim(CStr(SP_REC.SP_ACNAM)), 140)
                 tblImportRptDetail.Recordset.Fields("Amount").Value =
@@ -649,7 +649,7 @@ Friend Class frmMaintenance
         tblImportRptHeader.Recordset.Fields("BatchACNo").Value = lblACNo.Text
         tblImportRptHeader.Recordset.Fields("BatchACName").Value = lblACName.Text
         tblImportRptHeader.Recordset.Fields("TxType").Value = lblTxType.Text
-        tblImportRptHeader.Recordset.Fields("TotalCount").Value = CShort(nCnt1 + nCnt2)
+        tblImportRptHeader.Recordset.Fields("TotalCount").Value = nCnt1 + nCnt2
 
         tblImportRptHeader.Recordset.Fields("InsertCount").Value = nCnt1
         tblImportRptHeader.Recordset.Fields("RejectCount").Value = nCnt2
@@ -669,7 +669,7 @@ Friend Class frmMaintenance
         clsDBHelper.ADODCRefresh(tblImportRptHeader)
         clsDBHelper.ADODCRefresh(tblImportRptDetail)
 
-        MDIfrmAPMain.Message("The number of records imported = " & CShort(nCnt1))
+        MDIfrmAPMain.Message("The number of records imported = " & nCnt1)
         APDetailRecordSet.OpenRecordset(DAO.RecordsetTypeEnum.dbOpenDynaset)
 
         BindGridView(APDetailRecordSet)
@@ -830,7 +830,7 @@ Friend Class frmMaintenance
 
                 If Not tblImportRptDetail.Recordset.EOF Then tblImportRptDetail.Recordset.MoveLast()
                 tblImportRptDetail.Recordset.AddNew()
-                tblImportRptDetail.Recordset.Fields("LineNo").Value = CShort(nCnt1 + nCnt2) + 1
+                tblImportRptDetail.Recordset.Fields("LineNo").Value = nCnt1 + nCnt2 + 1
                 tblImportRptDetail.Recordset.Fields("ACNo").Value = Strings.Left(Trim(sAcNumber), 50)
                 tblImportRptDetail.Recordset.Fields("ACName").Value = Strings.Left(Trim(CStr(SP_REC.SP_ACNAM)), 140)
                 tblImportRptDetail.Recordset.Fields("Amount").Value =
@@ -862,7 +862,7 @@ Friend Class frmMaintenance
         tblImportRptHeader.Recordset.Fields("BatchACNo").Value = lblACNo.Text
         tblImportRptHeader.Recordset.Fields("BatchACName").Value = lblACName.Text
         tblImportRptHeader.Recordset.Fields("TxType").Value = lblTxType.Text
-        tblImportRptHeader.Recordset.Fields("TotalCount").Value = CShort(nCnt1 + nCnt2)
+        tblImportRptHeader.Recordset.Fields("TotalCount").Value = nCnt1 + nCnt2
 
         tblImportRptHeader.Recordset.Fields("InsertCount").Value = nCnt1
         tblImportRptHeader.Recordset.Fields("RejectCount").Value = nCnt2
@@ -884,7 +884,7 @@ Friend Class frmMaintenance
 
         APDetailRecordSet.OpenRecordset(DAO.RecordsetTypeEnum.dbOpenDynaset)
 
-        MDIfrmAPMain.Message("The number of records imported = " & CShort(nCnt1))
+        MDIfrmAPMain.Message("The number of records imported = " & nCnt1)
         CalculateTotal()
         BindGridView(APDetailRecordSet)
 
@@ -967,7 +967,7 @@ Friend Class frmMaintenance
 
         ' The batch account is compared in BBB-RRR-account form. Trim removes the padding of the
         ' 31-character account field.
-        sACNumberX = CStr(sBankCodeX) & "-" & CStr(sBranCodeX) & "-" & CStr(sACNumberX)
+        sACNumberX = sBankCodeX & "-" & sBranCodeX & "-" & sACNumberX
         If Trim(sACNumberX) <> Trim(lblACNo.Text) Then
             If MsgBox("Batch A/C number (" & sACNumberX & ") not match. Proceed or not?",
                       MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "A/C number Mismatch") = MsgBoxResult.No Then
@@ -1021,11 +1021,11 @@ Friend Class frmMaintenance
             APDetailRecordSet.AddNew()
             APDetailRecordSet.Fields("spfilename").Value = ModAPmain.sgCurFileName
             APDetailRecordSet.Fields("spacname").Value = sHolderID
-            APDetailRecordSet.Fields("sptmpacno").Value = CStr(sBankCode) & "-" & CStr(sBranCode) & "-" & CStr(sACNumber)
+            APDetailRecordSet.Fields("sptmpacno").Value = sBankCode & "-" & sBranCode & "-" & sACNumber
 
-            APDetailRecordSet.Fields("spbankcode").Value = CStr(sBankCode)
-            APDetailRecordSet.Fields("spbranchcode").Value = CStr(sBranCode)
-            APDetailRecordSet.Fields("spacno").Value = CStr(sACNumber)
+            APDetailRecordSet.Fields("spbankcode").Value = sBankCode
+            APDetailRecordSet.Fields("spbranchcode").Value = sBranCode
+            APDetailRecordSet.Fields("spacno").Value = sACNumber
             If IsNumeric(sAmount) Then
                 ' Here the amount field is eleven digits: nine whole units and two cents. For
                 ' example, "00001234550" becomes "000012345.50" and then 12345.50. Unlike the
@@ -1048,7 +1048,7 @@ Friend Class frmMaintenance
         FileClose(1)
 
         APDetailRecordSet.OpenRecordset(DAO.RecordsetTypeEnum.dbOpenDynaset)
-        MDIfrmAPMain.Message("The number of records imported = " & CShort(nCnt1))
+        MDIfrmAPMain.Message("The number of records imported = " & nCnt1)
         CalculateTotal()
         BindGridView(APDetailRecordSet)
 
@@ -1092,7 +1092,7 @@ Friend Class frmMaintenance
             nRecIns = CShort(lblTotalCnt.Text) - nRecIns
 
             BindGridView(APDetailRecordSet)
-            MDIfrmAPMain.Message("The number of records imported = " & CShort(nRecIns))
+            MDIfrmAPMain.Message("The number of records imported = " & nRecIns)
 
             If Not dbACMASTER Is Nothing Then
                 dbACMASTER.Close()

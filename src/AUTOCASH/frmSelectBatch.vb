@@ -122,7 +122,7 @@ Friend Class frmSelectBatch
                     Case TASK_IMPORT_BATCH
                         ' A different transaction type only warns; answering Yes still imports the
                         ' batch.
-                        If dgvBatch.SelectedRows(0).Cells(1).Value <> txnCode_to_Desc((sgCurTxType)) Then
+                        If dgvBatch.SelectedRows(0).Cells(1).Value <> txnCode_to_Desc(sgCurTxType) Then
                             If MsgBox("Transaction type mismatch. Proceed or not?", vbDefaultButton2 + vbYesNo, "Import Data") = vbNo Then
                                 Exit Sub
                             End If

@@ -260,14 +260,14 @@ Friend Class frmImportRpt
         On Error GoTo PrintReport_Error
 
         If bGenReportFile Then
-            GenReportFile((sReportID), (sBatchID))
+            GenReportFile(sReportID, sBatchID)
         End If
 
         Dim ofs As Object
         ofs = CreateObject("Scripting.filesystemobject")
         ' Portrait orientation, with fixed-width Courier New so the padded report columns stay
         ' aligned.
-        w.Orientation = 1
+        w.Orientation = Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.PrinterObjectConstants.vbPRORPortrait
         w.Font = VB6.FontChangeName(w.Font, "Courier New")
         w.FontSize = 10
 
@@ -286,7 +286,7 @@ Friend Class frmImportRpt
             End If
         Loop
         w.EndDoc()
-        MDIfrmAPMain.Message(("Report (" & sReportID & ") is printed"))
+        MDIfrmAPMain.Message("Report (" & sReportID & ") is printed")
 
 PrintReport_Exit:
         FileClose(1)

@@ -292,8 +292,7 @@ Friend Class frmPrintRptMCQ
         Dim fsoObj As Object
         fsoObj = CreateObject("Scripting.filesystemobject") 'create a new FSO object
 
-        ' 1 selects portrait orientation.
-        Printer.Orientation = 1
+        Printer.Orientation = PrinterObjectConstants.vbPRORPortrait
         Printer.Font = VB6.FontChangeName(Printer.Font, "Courier New")
         Printer.FontSize = 10
         FileOpen(1, "$$$$$$$$.TXT", OpenMode.Input)

@@ -484,8 +484,7 @@ L1:
             Exit Function
         End If
 
-        ' With Sunday as the first day of the week, Weekday returns 1 for Sunday.
-        If Weekday(CDate(mskValueDate.Text), FirstDayOfWeek.Sunday) = 1 Then
+        If Weekday(CDate(mskValueDate.Text), FirstDayOfWeek.Sunday) = vbSunday Then
             MsgBox("Value Date cannot be on Sunday!", MsgBoxStyle.OkOnly)
             Exit Function
         End If

@@ -265,7 +265,7 @@ Friend Class frmMaintMCQ
                 reasons.Add("Invalid Date")
             ElseIf DateDiff(DateInterval.Day, Today, dValueDate) > 30 Or DateDiff(DateInterval.Day, Today, dValueDate) <= 0 Then
                 reasons.Add("Value Date should be within 30 days and should not be today")
-            ElseIf Weekday(dValueDate, FirstDayOfWeek.Sunday) = 1 Then
+            ElseIf Weekday(dValueDate, FirstDayOfWeek.Sunday) = vbSunday Then
                 reasons.Add("Value Date cannot be on Sunday")
             End If
             If Array.IndexOf(DELIVERY_CODES, fields(10)) < 0 Then reasons.Add("Invalid Delivery Method")
